@@ -1,0 +1,24 @@
+Option Explicit On
+Option Strict On
+
+
+''' <summary>
+''' Preset of CFCalculateRHBase for unit size 6, recovery class RX and register type B. All
+''' behaviour comes from the base class.
+''' </summary>
+Public Class CFCalculateRH6BRX
+    Inherits CFCalculateRHBase
+
+
+    Private Const GERAETE_GROESSE As CFDataRoofVent.EGeraeteGroessen = CFDataRoofVent.EGeraeteGroessen.GROESSE_6
+    Private Const PWT_GROESSE As CFDataRoofVent.ERueckwaermzahl = CFDataRoofVent.ERueckwaermzahl.GROESSE_RX
+    Private Const REGISTER_TYP As CFDataRoofVent.ERegisterTyp = CFDataRoofVent.ERegisterTyp.TYP_B
+
+
+#Region " Constructor "
+    Public Sub New()
+        MyBase.New(CFDataRoofVent.EGeraeteGroessen.GROESSE_6, CFDataRoofVent.ERueckwaermzahl.GROESSE_RX, CFDataRoofVent.ERegisterTyp.TYP_B)
+    End Sub
+#End Region
+
+End Class

@@ -1,0 +1,18 @@
+Option Strict On
+Option Explicit On
+''' <summary>
+''' RHC unit of size 6 with heat recovery RX, heating register type B and cooling register type
+''' C.
+''' </summary>
+Public Class CFCalculateRHC6BCRX
+    Inherits CFCalculateRHCBase
+
+    Private Const GERAETE_GROESSE As CFDataRoofVent.EGeraeteGroessen = CFDataRoofVent.EGeraeteGroessen.GROESSE_6
+    Private Const PWT_GROESSE As CFDataRoofVent.ERueckwaermzahl = CFDataRoofVent.ERueckwaermzahl.GROESSE_RX
+    Private Const REGISTER_TYP As CFDataRoofVent.ERegisterTyp = CFDataRoofVent.ERegisterTyp.TYP_B
+    Private Const REGISTER_TYP2 As CFDataRoofVent.ERegisterTyp = CFDataRoofVent.ERegisterTyp.TYP_C
+
+    Public Sub New()
+        MyBase.New(GERAETE_GROESSE, CFDataRoofVent.ERueckwaermzahl.GROESSE_RX, CFDataRoofVent.ERegisterTyp.TYP_B, CFDataRoofVent.ERegisterTyp.TYP_C)
+    End Sub
+End Class

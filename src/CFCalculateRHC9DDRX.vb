@@ -1,0 +1,18 @@
+Option Strict On
+Option Explicit On
+''' <summary>
+''' RHC unit of size 9 with heat recovery RX and register type D for both the heating and the
+''' cooling coil.
+''' </summary>
+Public Class CFCalculateRHC9DDRX
+    Inherits CFCalculateRHCBase
+
+    Private Const GERAETE_GROESSE As CFDataRoofVent.EGeraeteGroessen = CFDataRoofVent.EGeraeteGroessen.GROESSE_9
+    Private Const PWT_GROESSE As CFDataRoofVent.ERueckwaermzahl = CFDataRoofVent.ERueckwaermzahl.GROESSE_RX
+    Private Const REGISTER_TYP As CFDataRoofVent.ERegisterTyp = CFDataRoofVent.ERegisterTyp.TYP_D
+    Private Const REGISTER_TYP2 As CFDataRoofVent.ERegisterTyp = CFDataRoofVent.ERegisterTyp.TYP_D
+
+    Public Sub New()
+        MyBase.New(GERAETE_GROESSE, CFDataRoofVent.ERueckwaermzahl.GROESSE_RX, CFDataRoofVent.ERegisterTyp.TYP_D, CFDataRoofVent.ERegisterTyp.TYP_D)
+    End Sub
+End Class

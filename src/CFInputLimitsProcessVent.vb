@@ -1,0 +1,43 @@
+''' <summary>
+''' Index 0 of each value list holds item 1 of the list above, so index 5 is Istwert Max. TAussen's
+''' 25.0 + 7.0 is stored as 32.0.
+''' </summary>
+Public Class CFInputLimitsProcessVent
+	'Namenstabelle
+	'TAussen
+	'RFAussen
+	'TAbluft
+	'RFInnen
+	'TRaum
+	'TVorlauf
+	'TRuecklauf
+
+	'Werte:
+	'1: Wertebereich Min
+	'2: Wertebereich Max
+	'3: TAB1 Sollwert Min
+	'4: TAB1 Sollwert Max
+	'5: TAB1 Standard
+	'6: TAB1 Istwert Max
+
+	Private Shared dicProcessVent As New Dictionary(Of String, Double())() From { _
+	 {"TAussen", New Double() {-60.0, 15.0, -12.0, 0.0, 50.0, 25.0 + 7.0}}, _
+	 {"RFAussen", New Double() {0.0, 100.0, 90.0, 0.0, 90.0, 40.0}}, _
+	 {"TAbluft", New Double() {0.0, 45.0, 22.0, 0.0, 45.0, 28.0}}, _
+   {"RFInnen", New Double() {0.0, 70.0, 30.0, 0.0, 70.0, 50.0}}, _
+   {"TRaum", New Double() {0.0, 40.0, 20.0, 0.0, 40.0, 26.0}}, _
+	 {"TVorlauf", New Double() {30.0, 90.0, 60.0, 5.0, 28.0, 6.0}}, _
+   {"TRuecklauf", New Double() {20.0, 80.0, 40.0, 8.0, 40.0, 12.0}} _
+	}
+
+	Public Shared Function GetLimits(ByVal i_eDevice As CCommon.TDeviceDescription, ByVal i_strInput As String) As Double()
+		Try
+			' Unit type only appears in the error message. The shared array itself is returned, so
+			' a caller writing to it alters later results.
+			Return CFInputLimitsProcessVent.dicProcessVent(i_strInput)
+		Catch exc As Exception
+			Throw New Exception(String.Format("CFInputLimitsProcessVent.GetLimits: UnitType '{0}', Input:'{1}', Exc:{2}", i_eDevice.UnitType, i_strInput, exc.Message))
+		End Try
+	End Function
+
+End Class
