@@ -82,6 +82,14 @@ Partial Public Class FMain
     Friend WithEvents chkActiveSecurity As CheckBox
     Friend WithEvents miSprachenSI As ToolStripMenuItem
 
+    'Form overrides dispose to clean up the component list.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
 #End Region
 
     ''' <summary>

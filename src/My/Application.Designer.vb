@@ -1,0 +1,24 @@
+Namespace My
+
+	''' <summary>
+	''' Start of the program: MyType WindowsForms makes Main, which opens FMain and ends when it closes.
+	''' </summary>
+	Partial Friend Class MyApplication
+
+		<Global.System.Diagnostics.DebuggerStepThrough()>
+		Public Sub New()
+			MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+			Me.IsSingleInstance = False
+			Me.EnableVisualStyles = True
+			Me.SaveMySettingsOnExit = False
+			Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+		End Sub
+
+		<Global.System.Diagnostics.DebuggerStepThrough()>
+		Protected Overrides Sub OnCreateMainForm()
+			Me.MainForm = Global.Milazo.RenteRa.FMain
+		End Sub
+
+	End Class
+
+End Namespace
