@@ -1,0 +1,67 @@
+Imports System.IO
+
+Public Class ProjectDataTests
+
+    Private Shared Function TempFile() As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".hov")
+    End Function
+
+    <Fact>
+    Public Sub SaveThenLoadGivesBackInputAndProjectData()
+        ' The input as FMain.GetInputValues builds it: device, doubles, media as enums, list keys
+        ' and the unit panel's values.
+        Dim oInput As New CFInput(New CCommon.TDeviceDescription(CCommon.GetFullPath("MP")))
+        oInput.Input.Add("T_Aussenluft_Heizen", -12.5)
+        oInput.Input.Add("Medium", CCommon.EMedium.EthyleneGlycol30)
+        oInput.Input.Add("T_Raumluft_2", 2)
+        oInput.Input.Add("Filter", CCommon.EFilter.FlatFilter)
+        oInput.Input.Add("Schalldaempfer", True)
+        Dim oData As New CFProjectData
+        oData.ProjektInfo.Name = "Halle 3"
+        oData.Planer.Email = "plan@example.org"
+
+        Dim strFile As String = TempFile()
+        Try
+            Dim oOut As New CFInOut
+            oOut.FacInputData = oInput
+            oOut.FacProjectData = oData
+            Assert.True(oOut.Save(strFile))
+
+            Dim oIn As New CFInOut
+            Assert.True(oIn.Load(strFile))
+            Dim oBack As CDictObject = oIn.FacInputData.Input
+            Assert.Equal(oInput.Input.Keys, oBack.Keys)
+            Assert.Equal(CInt(CCommon.ETopVentDeviceTypes.MP), CType(oBack.Value("Device"), CCommon.TDeviceDescription).UnitType)
+            Assert.Equal(-12.5, oBack.Value("T_Aussenluft_Heizen"))
+            Assert.Equal(CInt(CCommon.EMedium.EthyleneGlycol30), CInt(oBack.Value("Medium")))
+            Assert.Equal(2, oBack.Value("T_Raumluft_2"))
+            Assert.Equal(CInt(CCommon.EFilter.FlatFilter), CInt(oBack.Value("Filter")))
+            Assert.Equal(True, oBack.Value("Schalldaempfer"))
+            Assert.Equal("Halle 3", oIn.FacProjectData.ProjektInfo.Name)
+            Assert.Equal("plan@example.org", oIn.FacProjectData.Planer.Email)
+            Assert.Equal("", oIn.FacProjectData.Kunde.Firma)
+        Finally
+            File.Delete(strFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadOfAFileThatIsNoProjectFileFailsAndKeepsTheData()
+        Dim oInOut As New CFInOut
+        Dim oData As CFProjectData = oInOut.FacProjectData
+        Dim strFile As String = TempFile()
+        Try
+            File.WriteAllText(strFile, "T_Aussenluft_Heizen;-12")
+            Assert.False(oInOut.Load(strFile))
+            File.WriteAllText(strFile, "<?xml version=""1.0""?><CDictObject><Item/></CDictObject>")
+            Assert.False(oInOut.Load(strFile))
+            File.WriteAllText(strFile, "<?xml version=""1.0""?><Project><Input/></Project>")
+            Assert.False(oInOut.Load(strFile))
+        Finally
+            File.Delete(strFile)
+        End Try
+        Assert.False(oInOut.Load(strFile))
+        Assert.Same(oData, oInOut.FacProjectData)
+    End Sub
+
+End Class
