@@ -77,7 +77,7 @@ Public Class CFDataDHV : Inherits CFDataTopVent : Implements IData 'DHV ADICOOL
         Try
             ' iIndex is declared outside the Try so the Catch can report it; -1 there means no
             ' entry matched.
-            iIndex = GetIndex(Me.[nGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
+            iIndex = GetIndex(Me.[m_eGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
             ' An unknown key throws KeyNotFoundException, and an index of -1 throws
             ' IndexOutOfRangeException; both land in the Catch. Keys match exactly and are
             ' case-sensitive, so "ke-Wert" needs its hyphen.
@@ -165,7 +165,7 @@ Public Class CFDataDKV : Inherits CFDataTopVent : Implements IData 'DKV ADICOOL
         Try
             ' A size, type and speed combination not listed below gives -1 and fails on the array
             ' access.
-            iIndex = GetIndex(Me.[nGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
+            iIndex = GetIndex(Me.[m_eGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
             Return dicValues(i_strValue)(iIndex)
         Catch Exc As Exception
             Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, iIndex, Exc.Message))
@@ -259,7 +259,7 @@ Public Class CFDataCC : Inherits CFDataTopVent : Implements IData 'CC VENTCONVEC
         Dim iIndex As Integer
         Try
             ' Any fan speed other than Speed2 gives -1 here.
-            iIndex = GetIndex(Me.[nGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
+            iIndex = GetIndex(Me.[m_eGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
             Return dicValues(i_strValue)(iIndex)
         Catch Exc As Exception
             Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, iIndex, Exc.Message))
@@ -353,7 +353,7 @@ Public Class CFDataCH : Inherits CFDataTopVent : Implements IData 'CH CASSETTE
         Dim iIndex As Integer
         Try
             ' TYP_D and fan speeds other than Speed2 give -1 here.
-            iIndex = GetIndex(Me.[nGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
+            iIndex = GetIndex(Me.[m_eGeraeteGroesse], Me.[m_eRegisterTyp], Me.[m_eFanSpeed])
             Return dicValues(i_strValue)(iIndex)
         Catch Exc As Exception
             Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, iIndex, Exc.Message))

@@ -39,7 +39,7 @@ Public Class CFDataCHC
     Public Overridable Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim nIndex As Integer
         Try
-            nIndex = GetIndex(n, m_eRegisterTyp, m_eRegisterTyp2, m_eFanSpeed)
+            nIndex = GetIndex(m_eGeraeteGroesse, m_eRegisterTyp, m_eRegisterTyp2, m_eFanSpeed)
             Return dicValues(i_strValue).GetValue(nIndex)
         Catch ex As Exception
             Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, nIndex, ex.Message))

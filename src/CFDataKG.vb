@@ -93,7 +93,7 @@ Public Class CFDataKG
         New IndexEntry(0, CFDataRoofVent.EGeraeteGroessen.GROESSE_9, CFDataRoofVent.ERueckwaermzahl.GROESSE_K1)
     }
 
-    Public Function Value(ByVal i_strValue As String) As Object
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim i As Integer ' Index bestimmen
 
         Try

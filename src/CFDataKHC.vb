@@ -123,8 +123,7 @@ Public Class CFDataKHC
     ''' <param name="i_strValue"></param>
     ''' <value></value>
     ''' <returns></returns>
-    Public ReadOnly Property Value(ByVal i_strValue As String) As Object Implements IData.Value
-        Get
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
             ' Declared outside the Try so the Catch can put it in the message. If the failure
             ' happens before GetIndex returns, it still reads 0.
             Dim nIndex As Integer
@@ -140,21 +139,18 @@ Public Class CFDataKHC
                 ' the original exception object is not attached.
                 Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, nIndex, ex.Message))
             End Try
-        End Get
-    End Property
+    End Function
 
     ''' <summary>
     ''' Direktzugriff auf einen Konstanten Datenwert, wandelt in Double um.
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
-    Public ReadOnly Property ValueDbl(ByVal i_strValue As String) As Double Implements IData.ValueDbl
-        Get
+    Public Function ValueDbl(ByVal i_strValue As String) As Double Implements IData.ValueDbl
             ' Only numeric columns convert. Reading a text column such as Gtyp or Spannung
             ' here throws a cast error, and that error is not wrapped like the ones in Value.
             Return CType(Value(i_strValue), Double)
-        End Get
-    End Property
+    End Function
 #End Region
 
 #Region " Private Methods "

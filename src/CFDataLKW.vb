@@ -114,7 +114,7 @@ Public Class CFDataLKW
     ''' Returns the boxed entry (Integer, Double or String), so callers must convert rather than
     ''' cast.
     ''' </summary>
-    Public Function Value(ByVal i_strValue As String) As Object
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim i As Integer ' Index bestimmen
 
         Try

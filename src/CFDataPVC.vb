@@ -79,7 +79,7 @@ Public Class CFDataPVC
     ''' <summary>
     ''' Returns the boxed entry as stored, so callers must convert instead of casting.
     ''' </summary>
-    Public Function Value(ByVal i_strValue As String) As Object
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim i As Integer ' Index bestimmen
 
         Try

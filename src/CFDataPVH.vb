@@ -86,7 +86,7 @@ Public Class CFDataPVH
     ''' Returns the entry boxed as stored (Integer, Double or String), so callers must convert
     ''' rather than cast.
     ''' </summary>
-    Public Function Value(ByVal i_strValue As String) As Object
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim i As Integer ' Index bestimmen
 
         Try

@@ -91,7 +91,7 @@ Public Class CFDataRG
         New IndexEntry(0, CFDataRoofVent.EGeraeteGroessen.GROESSE_9, CFDataRoofVent.ERueckwaermzahl.GROESSE_RY)
     }
 
-    Public Function Value(ByVal i_strValue As String) As Object
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim i As Integer ' Index bestimmen
 
         Try

@@ -142,8 +142,7 @@ Public Class CFDataRP
     ''' <param name="i_strValue"></param>
     ''' <value></value>
     ''' <returns></returns>
-    Public ReadOnly Property Value(ByVal i_strValue As String) As Object Implements IData.Value
-        Get
+    Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
             ' Declared outside the Try so the Catch can report it. It reads 0 if the failure
             ' comes before GetIndex returns.
             Dim nIndex As Integer
@@ -155,23 +154,20 @@ Public Class CFDataRP
             Catch ex As Exception
                 Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, nIndex, ex.Message))
             End Try
-        End Get
-    End Property
+    End Function
 
     ''' <summary>
     ''' Direktzugriff auf einen Konstanten Datenwert, wandelt in Double um.
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
-    Public ReadOnly Property ValueDbl(ByVal i_strValue As String) As Double Implements IData.ValueDbl
-        Get
+    Public Function ValueDbl(ByVal i_strValue As String) As Double Implements IData.ValueDbl
             ' Columns that hold NIM come back as NaN rather than failing. Anlaufstrom_WP and
             ' Registerinhalt_Verdampfer do this for indexes 0 to 3, so callers must check
             ' before calculating. Text columns such as Typ_Kaeltemittel throw a cast error
             ' that is not wrapped.
             Return CDbl(Value(i_strValue))
-        End Get
-    End Property
+    End Function
 #End Region
 
 #Region " Private Methods "

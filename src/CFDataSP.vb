@@ -35,7 +35,7 @@ Public Class CFDataSP
     Public Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim nIndex As Integer
         Try
-            nIndex = GetIndex(n, m_eWPTyp)
+            nIndex = GetIndex(m_eGeraeteGroesse, m_eWPTyp)
             Return dicValues(i_strValue).GetValue(nIndex)
         Catch ex As Exception
             Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, nIndex, ex.Message))

@@ -121,7 +121,7 @@ Public Class CFDataTP ' Serielle Tulipan NK
   Public Overloads Function Value(ByVal i_strValue As String) As Object Implements IData.Value
     Dim nIndex As Integer
     Try
-      nIndex = GetIndex(n, m_eWPTyp)
+      nIndex = GetIndex(m_eGeraeteGroesse, m_eWPTyp)
       Return dicValues(i_strValue)(nIndex)
     Catch exc As Exception
       Throw New Exception(String.Format("Value('{0}'), Index:'{1}', Exc:{2}", i_strValue, nIndex, exc.Message))
