@@ -385,6 +385,12 @@ Public Class CCommon
 		LKW
 		RG
 		KG
+		' No device has the RWC types; Type10 and Type11 are other names of RG and KG.
+		RWC800
+		RWC1200
+		RWC1600
+		Type10 = RG
+		Type11 = KG
 	End Enum
 
 	'''  Enum für Topventtypen. Reihenfolge muss mit der Anzeige in der Combo übereinstimmen (siehe FSetup.GetDeviceTypes)
@@ -428,6 +434,15 @@ Public Class CCommon
 		PVH
 		PVC
 		PV
+	End Enum
+
+	''' <summary>
+	''' ProcessVent unit types in the order of EProcessVentDeviceTypes (PVH, PVC, PV).
+	''' </summary>
+	Public Enum EUnitTypeProcessVent
+		MoveE = 0
+		MoveO = 1
+		MoveC = 2
 	End Enum
 
 	''' <summary>

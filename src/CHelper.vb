@@ -1,11 +1,15 @@
 Public Class CHelper
 
     ''' <summary>
-    ''' Translates the control, if it is an ILanguage, and every ILanguage control below it.
+    ''' Translates the control, if it is an ILanguage, and every ILanguage control below it. Input
+    ''' controls and unit panels translate their own children.
     ''' </summary>
     Public Shared Sub UpdateLanguage(ByVal i_oControl As Control)
         If TypeOf i_oControl Is ILanguage Then
             DirectCast(i_oControl, ILanguage).UpdateLanguage()
+        End If
+        If TypeOf i_oControl Is UInputBase OrElse TypeOf i_oControl Is UInputUnitBase Then
+            Exit Sub
         End If
         UpdateLanguage(i_oControl.Controls)
     End Sub
