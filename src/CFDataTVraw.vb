@@ -1,5 +1,6 @@
 '=======================================================================================
 ' als Ablösung T_V_raw_data, V_raw_Data
+' The rows of dicValuesRaw are placeholders, not measured product data.
 '=======================================================================================
 
 Public Class CFDataTVraw
@@ -72,8 +73,20 @@ Public Class CFDataTVraw
   End Structure
 
   ''' <summary>
-  ''' Stays Nothing until assigned elsewhere. Each row holds ROW_LENGTH cells.
+  ''' Each row holds ROW_LENGTH cells. Placeholder rows, not measured data: one row per unit and
+  ''' fan speed air flow at the panel defaults (room 0 °C, flow/return 40/20, water); any other
+  ''' combination finds no row.
   ''' </summary>
-  Public Shared dicValuesRaw(,) As Object
+  Public Shared dicValuesRaw(,) As Object = {
+    {1, "VR MINI", 1100, 0, 40, 20, 5.5, 14.9, 0.236, 4.0, 0, "40/20"},
+    {2, "VR MINI", 1650, 0, 40, 20, 7.0, 12.7, 0.301, 6.0, 0, "40/20"},
+    {3, "VR MINI", 2100, 0, 40, 20, 8.0, 11.4, 0.344, 8.0, 0, "40/20"},
+    {4, "VR2", 2400, 0, 40, 20, 13.0, 16.2, 0.558, 5.0, 0, "40/20"},
+    {5, "VR2", 3600, 0, 40, 20, 16.5, 13.7, 0.709, 7.5, 0, "40/20"},
+    {6, "VR2", 4850, 0, 40, 20, 19.5, 12.0, 0.838, 10.0, 0, "40/20"},
+    {7, "VR3", 3000, 0, 40, 20, 18.0, 17.9, 0.773, 6.0, 0, "40/20"},
+    {8, "VR3", 4100, 0, 40, 20, 22.0, 16.0, 0.945, 8.5, 0, "40/20"},
+    {9, "VR3", 5700, 0, 40, 20, 27.0, 14.1, 1.16, 12.0, 0, "40/20"}
+  }
 
 End Class
