@@ -391,7 +391,7 @@ Public Class CFCalculateTopVent
    ''' These defaults (size 6, register A for both registers, heat-pump type J) stay in effect until
    ''' something assigns the fields. The constructor below never sets them.
    ''' </summary>
-   Protected m As CFDataTopVent.EGeraeteGroessen = CFDataTopVent.EGeraeteGroessen.GROESSE_6
+   Protected m_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen = CFDataTopVent.EGeraeteGroessen.GROESSE_6
    Protected m_eRegisterTyp As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.TYP_A
    Protected m_eRegisterTyp2 As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.TYP_A
    ''' <summary>

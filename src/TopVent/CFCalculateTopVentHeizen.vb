@@ -11,9 +11,6 @@ Namespace TopVent
         Inherits CFCalculateTopVent
         Implements ICalculate
 
-        Private m_eRegisterTyp As CFDataTopVent.ERegisterTyp
-        Private m_bMischluftBerechnung As Boolean
-
         '''************************************************************************************************
         ''' <summary>
         ''' Konstruktur der Klasse CFCalculateTopVentHeizen.
@@ -31,7 +28,7 @@ Namespace TopVent
                        ByVal i_oData As CFDataTH, i_bMischluftBerechnung As Boolean)
             MyBase.New(New CDictObject(), i_oData)
 
-            m = i_eGeraeteGroesse
+            m_eGeraeteGroesse = i_eGeraeteGroesse
             m_eRegisterTyp = i_eRegisterTyp
             m_bMischluftBerechnung = i_bMischluftBerechnung
         End Sub
@@ -53,7 +50,7 @@ Namespace TopVent
                        ByVal i_oData As CFDataCH, i_bMischluftBerechnung As Boolean)
             MyBase.New(New CDictObject(), i_oData)
 
-            m = i_eGeraeteGroesse
+            m_eGeraeteGroesse = i_eGeraeteGroesse
             m_eRegisterTyp = i_eRegisterTyp
             m_bMischluftBerechnung = i_bMischluftBerechnung
         End Sub
@@ -75,7 +72,7 @@ Namespace TopVent
                        ByVal i_oData As CFDataMH, i_bMischluftBerechnung As Boolean)
             MyBase.New(New CDictObject(), i_oData)
 
-            m = i_eGeraeteGroesse
+            m_eGeraeteGroesse = i_eGeraeteGroesse
             m_eRegisterTyp = i_eRegisterTyp
             m_bMischluftBerechnung = i_bMischluftBerechnung
         End Sub
@@ -97,7 +94,7 @@ Namespace TopVent
                        ByVal i_oData As CFDataSH, i_bMischluftBerechnung As Boolean)
             MyBase.New(New CDictObject(), i_oData)
 
-            m = i_eGeraeteGroesse
+            m_eGeraeteGroesse = i_eGeraeteGroesse
             m_eRegisterTyp = i_eRegisterTyp
             m_bMischluftBerechnung = i_bMischluftBerechnung
         End Sub
@@ -119,7 +116,7 @@ Namespace TopVent
                        ByVal i_oData As CFDataDHV, i_bMischluftBerechnung As Boolean)
             MyBase.New(New CDictObject(), i_oData)
 
-            m = i_eGeraeteGroesse
+            m_eGeraeteGroesse = i_eGeraeteGroesse
             m_eRegisterTyp = i_eRegisterTyp
             m_bMischluftBerechnung = i_bMischluftBerechnung
         End Sub
@@ -141,7 +138,7 @@ Namespace TopVent
                        ByVal i_oData As CFDataNHV, i_bMischluftBerechnung As Boolean)
             MyBase.New(New CDictObject(), i_oData)
 
-            m = i_eGeraeteGroesse
+            m_eGeraeteGroesse = i_eGeraeteGroesse
             m_eRegisterTyp = i_eRegisterTyp
             m_bMischluftBerechnung = i_bMischluftBerechnung
         End Sub
@@ -304,7 +301,7 @@ Namespace TopVent
             ' Berechnung Register (Heizen)
             ' ----------------------
             AddDelimiter("Berechnung Register (Heizen)")
-            Dim oCFRegisterHeizen As New CFRegisterTopVentHeizen(m_dicResults, m_oData, m, m_eRegisterTyp)
+            Dim oCFRegisterHeizen As New CFRegisterTopVentHeizen(m_dicResults, m_oData, m_eGeraeteGroesse, m_eRegisterTyp)
 
             If m_bMischluftBerechnung Then
                 Select Case eDeviceType
@@ -339,7 +336,7 @@ Namespace TopVent
             Else
                 Select Case eDeviceType
                     Case CCommon.ETopVentDeviceTypes.DHV, CCommon.ETopVentDeviceTypes.NHV
-                        Dim oCFRegisterHeizenAlt As New CFRegisterTopVentHeizenAlt(m_dicResults, m_oData, eDeviceType, m, m_eRegisterTyp, iSpeed)
+                        Dim oCFRegisterHeizenAlt As New CFRegisterTopVentHeizenAlt(m_dicResults, m_oData, eDeviceType, m_eGeraeteGroesse, m_eRegisterTyp, iSpeed)
                         oCFRegisterHeizenAlt.Calculate(False, m_dicResults.ValueDbl("V_Nenn"),
                                                     m_dicResults.ValueDbl("T_Vorlauf_Heizen"),
                                                     m_dicResults.ValueDbl("T_Ruecklauf_Heizen"),

@@ -17,21 +17,21 @@ Public Class CFCalculateTopVentKuehlen
     ' Every instance hands its base a new CDictObject, so each calculator starts from its own
     ' empty dictionary.
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataCC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataDKV, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
@@ -41,7 +41,7 @@ Public Class CFCalculateTopVentKuehlen
   ''' </summary>
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_eRegisterTyp2 As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataTHC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_eRegisterTyp2 = i_eRegisterTyp2
     m_bMischluftBerechnung = i_bMischluftBerechnung
@@ -49,7 +49,7 @@ Public Class CFCalculateTopVentKuehlen
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_eRegisterTyp2 As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataCHC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_eRegisterTyp2 = i_eRegisterTyp2
     m_bMischluftBerechnung = i_bMischluftBerechnung
@@ -57,21 +57,21 @@ Public Class CFCalculateTopVentKuehlen
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataMC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataSC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_eRegisterTyp2 As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataMHC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_eRegisterTyp2 = i_eRegisterTyp2
     m_bMischluftBerechnung = i_bMischluftBerechnung
@@ -79,7 +79,7 @@ Public Class CFCalculateTopVentKuehlen
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eRegisterTyp As CFDataTopVent.ERegisterTyp, ByVal i_eRegisterTyp2 As CFDataTopVent.ERegisterTyp, ByVal i_oData As CFDataSHC, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eRegisterTyp = i_eRegisterTyp
     m_eRegisterTyp2 = i_eRegisterTyp2
     m_bMischluftBerechnung = i_bMischluftBerechnung
@@ -91,28 +91,28 @@ Public Class CFCalculateTopVentKuehlen
   ''' </summary>
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eWPTyp As CFDataTopVent.EWPTyp, ByVal i_oData As CFDataTP, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eWPTyp = i_eWPTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eWPTyp As CFDataTopVent.EWPTyp, ByVal i_oData As CFDataCP, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eWPTyp = i_eWPTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eWPTyp As CFDataTopVent.EWPTyp, ByVal i_oData As CFDataMP, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eWPTyp = i_eWPTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
 
   Public Sub New(ByVal i_eGeraeteGroesse As CFDataTopVent.EGeraeteGroessen, ByVal i_eWPTyp As CFDataTopVent.EWPTyp, ByVal i_oData As CFDataSP, ByVal i_bMischluftBerechnung As Boolean)
     MyBase.New(New CDictObject, i_oData)
-    m = i_eGeraeteGroesse
+    m_eGeraeteGroesse = i_eGeraeteGroesse
     m_eWPTyp = i_eWPTyp
     m_bMischluftBerechnung = i_bMischluftBerechnung
   End Sub
@@ -251,7 +251,7 @@ Public Class CFCalculateTopVentKuehlen
     ' The heating coil is calculated in cooling mode as well. Its T_Zuluft feeds the discharge
     ' height and its Heizleistung feeds the heating performance data below.
     AddDelimiter("Berechnung Register (Heizen)")
-    Dim oRegisterHeizen As New CFRegisterTopVentHeizen(m_dicResults, m_oData, m, m_eRegisterTyp)
+    Dim oRegisterHeizen As New CFRegisterTopVentHeizen(m_dicResults, m_oData, m_eGeraeteGroesse, m_eRegisterTyp)
     ' In mixed-air mode the outdoor air temperature and MindestAussenluftMenge are passed in. Of
     ' these types, only MHC, THC and SHC also pass the hydraulic group flag.
     If m_bMischluftBerechnung Then
@@ -273,7 +273,7 @@ Public Class CFCalculateTopVentKuehlen
         ' unit type and fan speed and passes False where all other branches pass True. It does not
         ' receive Luftvolumenfaktor.
         Case ETopVentDeviceTypes.DKV
-          Dim oRegisterHeizenAlt As New CFRegisterTopVentHeizenAlt(m_dicResults, m_oData, eUnitType, m, m_eRegisterTyp, eDrehzahl)
+          Dim oRegisterHeizenAlt As New CFRegisterTopVentHeizenAlt(m_dicResults, m_oData, eUnitType, m_eGeraeteGroesse, m_eRegisterTyp, eDrehzahl)
           oRegisterHeizenAlt.Calculate(False, m_dicResults.ValueDbl("V_Nenn"), m_dicResults.ValueDbl("T_Vorlauf_Heizen"), m_dicResults.ValueDbl("T_Ruecklauf_Heizen"), CType(m_dicResults.Value("Medium"), EMedium), _
           m_dicResults.ValueDbl("T_Abluft_Heizen"), m_dicResults.ValueDbl("Volumenstrom"), _
           "T_Zuluft", "Heizleistung", "Wassermenge_Heizen", "Druckverlust_Heizen")
@@ -319,9 +319,9 @@ Public Class CFCalculateTopVentKuehlen
     ' their second coil type field is never read.
     Select Case eUnitType
       Case ETopVentDeviceTypes.MHC, ETopVentDeviceTypes.THC, ETopVentDeviceTypes.SHC, ETopVentDeviceTypes.CHC
-        oRegisterKuehlen = New CFRegisterTopVentKuehlen(m_dicResults, m_oData, m, m_eRegisterTyp2)
+        oRegisterKuehlen = New CFRegisterTopVentKuehlen(m_dicResults, m_oData, m_eGeraeteGroesse, m_eRegisterTyp2)
       Case Else
-        oRegisterKuehlen = New CFRegisterTopVentKuehlen(m_dicResults, m_oData, m, m_eRegisterTyp)
+        oRegisterKuehlen = New CFRegisterTopVentKuehlen(m_dicResults, m_oData, m_eGeraeteGroesse, m_eRegisterTyp)
     End Select
 
     If m_bMischluftBerechnung Then
@@ -363,7 +363,7 @@ Public Class CFCalculateTopVentKuehlen
         ' DKV again uses its own CFRegisterTopVentKuehlenAlt class with the unit type and fan
         ' speed. It passes False and does not receive Luftvolumenfaktor.
         Case ETopVentDeviceTypes.DKV
-          Dim oRegisterKuehlenAlt As New CFRegisterTopVentKuehlenAlt(m_dicResults, m_oData, eUnitType, m, m_eRegisterTyp, eDrehzahl)
+          Dim oRegisterKuehlenAlt As New CFRegisterTopVentKuehlenAlt(m_dicResults, m_oData, eUnitType, m_eGeraeteGroesse, m_eRegisterTyp, eDrehzahl)
           oRegisterKuehlenAlt.Calculate(False, m_dicResults.ValueDbl("V_Nenn"), m_dicResults.ValueDbl("T_Vorlauf_Kuehlen"), m_dicResults.ValueDbl("T_Ruecklauf_Kuehlen"), CType(m_dicResults.Value("Medium"), EMedium), _
           m_dicResults.ValueDbl("T_Raumluft_Kuehlen"), m_dicResults.ValueDbl("Rh_Raumluft_Kuehlen"), m_dicResults.ValueDbl("T_Abluft_Kuehlen"), m_dicResults.ValueDbl("Volumenstrom"), _
           "T_Zuluft_Kuehlen", "Rh_Zuluft_Kuehlen_Nom", "Kuehlleistung", "Kuehlleistung_sensibel", "Kuehlleistung_latent", "Kondensatmenge", "Wassermenge_Kuehlen", "Druckverlust_Kuehlen")

@@ -1,0 +1,23 @@
+''' <summary>
+''' Fixes this unit to size HV with register type C. The PVC base class does all the
+''' calculation.
+''' </summary>
+Public Class CFCalculatePVC_10C_HV
+	Inherits CFCalculatePVCBase
+
+#Region " Constants "
+
+	Private Const GERAETE_GROESSE As CFDataProcessVent.EGeraeteGroessen = CFDataProcessVent.EGeraeteGroessen.GROESSE_HV
+	Private Const REGISTER_TYP As CFDataProcessVent.ERegisterTyp = CFDataProcessVent.ERegisterTyp.TYP_C
+
+#End Region 'Constants
+
+#Region " Constructors / Destructors / Initializations "
+
+	Public Sub New()
+		MyBase.New(GERAETE_GROESSE, REGISTER_TYP)
+	End Sub
+
+#End Region 'Constructors / Destructors / Initializations
+
+End Class
