@@ -6,7 +6,8 @@ Imports Milazo.ENUM
 ''' Same lookup scheme as CFDataTHC, but the columns put 9AC, 9BC and 9CC before the D variants. The
 ''' same combination therefore maps to another column here, and rows cannot be copied between the
 ''' two classes unchanged. Rows such as "dp_SD" or the "_NK" distances do not exist here, so those
-''' keys fail.
+''' keys fail. The two hydraulic rows, which the mixed-air heating coil reads, are placeholders
+''' taken from CFDataSHC for the same size and coils, not product data.
 ''' </summary>
 Public Class CFDataMHC : Inherits CFDataTopVent : Implements IData
 
@@ -52,7 +53,9 @@ Public Class CFDataMHC : Inherits CFDataTopVent : Implements IData
         {"Wandabstand_max", New Object() {12, 12, 12, 15, 15, 15, 15, 15, 15}},
         {"Wandabstand_min", New Object() {6, 6, 6, 7, 7, 7, 7, 7, 7}},
         {"Geraeteabstand_max", New Object() {23, 23, 23, 31, 31, 31, 31, 31, 31}},
-        {"Geraeteabstand_min", New Object() {12, 12, 12, 14, 14, 14, 14, 14, 14}}
+        {"Geraeteabstand_min", New Object() {12, 12, 12, 14, 14, 14, 14, 14, 14}},
+        {"f_Hydraulik_Heizen", New Object() {1.2, 1.2, 1.2, 1.3, 1.3, 1.4, 1.3, 1.3, 1.4}},
+        {"dp_Hydraulik_Heizen", New Object() {23, 23, 23, 23, 23, 23, 23, 23, 23}}
     }
 
 #End Region

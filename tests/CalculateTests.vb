@@ -97,8 +97,8 @@ Public Class CalculateTests
         oResults = Calculate(NewInput("TV"))
         Assert.Equal(9, oResults.Count)
         AssertNumberedFromOne(oResults)
-        Assert.Equal({CCommon.EFanSpeed.Speed1, CCommon.EFanSpeed.Speed2, CCommon.EFanSpeed.Speed3},
-                     oResults.Select(Function(r) CType(r.oResults.Value("Drehzahl"), CCommon.EFanSpeed)).Distinct())
+        Assert.Equal(New CCommon.EFanSpeed() {CCommon.EFanSpeed.Speed1, CCommon.EFanSpeed.Speed2, CCommon.EFanSpeed.Speed3},
+                     oResults.Select(Function(r) CType(r.oResults.Value("Drehzahl"), CCommon.EFanSpeed)).Distinct().ToArray())
     End Sub
 
     <Fact>
@@ -122,6 +122,16 @@ Public Class CalculateTests
             Assert.True(oHot(i).oResults.ValueDbl("Heizleistung") > oNormal(i).oResults.ValueDbl("Heizleistung"))
             Assert.True(oHot(i).oResults.ValueDbl("T_Zuluft") > oNormal(i).oResults.ValueDbl("T_Zuluft"))
         Next
+
+        ' Adiabatic cooling (SH, size 9 only) keeps each variant's own coil and mixed-air setting.
+        Dim oAdiabat As CFInput = NewInput("SH")
+        oAdiabat.Input.SetValue("AdiabateKuehlung", True)
+        oAdiabat.Input.SetValue("T_Mischluft", 30.0)
+        oAdiabat.Input.SetValue("Rh_Mischluft", 40.0)
+        Dim oSize9 As List(Of CDictObject) = Calculate(oAdiabat).Skip(3).Select(Function(r) r.oResults).ToList()
+        Assert.All(oSize9, Sub(r) Assert.True(r.ValueBool("MischluftBerechnung")))
+        Assert.True(oSize9(0).ValueDbl("Heizleistung") < oSize9(2).ValueDbl("Heizleistung"))
+        Assert.True(oSize9(0).ValueDbl("Kuehlleistung_sensibel") > 0)
 
         ' An air flow below V_min is raised to it, with a note.
         Dim oLow As CFInput = NewInput("SHC")
