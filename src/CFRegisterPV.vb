@@ -163,3 +163,36 @@ Public Class CFRegisterPVH
 #End Region
 
 End Class
+
+''' <summary>
+''' Heating coil of the PV units, which come in one coil per size; it reads columns 14 and 15 of
+''' the CFRegisterBaseProcessVent tables.
+''' </summary>
+Public Class CFRegisterPV
+  Inherits CFRegisterHeating
+
+  Protected m_eGeraeteGroesse As CFDataProcessVent.EGeraeteGroessen
+
+  Public Sub New(ByVal i_dicResults As CDictObject, ByVal i_oData As IData, ByVal i_eGeraeteGroesse As CFDataProcessVent.EGeraeteGroessen)
+    MyBase.New(i_dicResults, i_oData)
+    Me.m_eGeraeteGroesse = i_eGeraeteGroesse
+  End Sub
+
+  Protected Overrides Function GetValueZuluftTemperatur(ByVal i_strKey As String) As Double
+    Return CFRegisterBaseProcessVent.dicZuluftTemperatur.Value(i_strKey, GetIndex)
+  End Function
+
+  Protected Overrides Function GetValueKondensatMenge(ByVal i_strKey As String) As Double
+    Return CFRegisterBaseProcessVent.dicKondensatMenge.Value(i_strKey, GetIndex)
+  End Function
+
+  Protected Overrides Function GetValueDruckverlustWasser(ByVal i_strKey As String) As Double
+    Return CFRegisterBaseProcessVent.dicDruckverlustWasser.Value(i_strKey, GetIndex)
+  End Function
+
+  Private Function GetIndex() As Integer
+    If Me.m_eGeraeteGroesse = CFDataProcessVent.EGeraeteGroessen.GROESSE_SV Then Return 14
+    Return 15
+  End Function
+
+End Class

@@ -7,17 +7,17 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     ''' <summary>
     ''' Supply-air sound level only, scaled by air volume and raised by the external pressure drop.
     ''' </summary>
-    Public Overloads Sub Calculate(ByVal dP_ZUL As Double, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Zuluft As String)
+    Public Overloads Sub Calculate(ByVal dP_ZUL_Eingabe As Double, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Zuluft As String)
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim dp_ZUL As Double
         ' Both sides are rounded to one decimal before comparing, so 5.04 against a maximum of 5.0
         ' is not capped and passes through unrounded. Only a value above the maximum at one
         ' decimal is replaced by the maximum and raises the hint.
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim Lp_ZUL_Nom As Double = DataAsDbl("Lp_ZUL_Nom") 'db
@@ -52,14 +52,14 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     ''' Supply level with filter and silencer options: a filter adds Lf_Filter, a silencer subtracts
     ''' ED_SD.
     ''' </summary>
-    Public Overloads Sub Calculate(ByVal dP_ZUL As Double, ByVal Filter As CCommon.EFilter, ByVal Schalldaempfer As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Zuluft As String)
+    Public Overloads Sub Calculate(ByVal dP_ZUL_Eingabe As Double, ByVal Filter As CCommon.EFilter, ByVal Schalldaempfer As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Zuluft As String)
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim dp_ZUL As Double
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim FilterFlagZUL As Integer
@@ -92,15 +92,15 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     ''' The outdoor-air level is taken from the data as it stands. It gets no volume scaling,
     ''' silencer or pressure term, unlike the supply level.
     ''' </summary>
-    Public Overloads Sub Calculate(ByVal dP_ZUL As Double, ByVal Schalldaempfer As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Zuluft As String)
+    Public Overloads Sub Calculate(ByVal dP_ZUL_Eingabe As Double, ByVal Schalldaempfer As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Zuluft As String)
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim Lp_AUL_total As Double = DataAsDbl("Schalldruck_Aussenluft")
         Dim dp_ZUL As Double
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim SchalldaempferFlag As Integer = CInt(IIf(Schalldaempfer, 1, 0))
@@ -121,7 +121,7 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     End Sub
 
     <Obsolete("not supported anymore, use standard function")>
-    Public Overloads Sub Calculate(ByVal i_eRegister As CFDataTopVent.ERegisterTyp, ByVal i_eELRegister As CFDataTopVent.EELRegisterTyp, ByVal dP_ZUL As Double, ByVal Filter As CCommon.EFilter, ByVal Schalldaempfer As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Zuluft As String)
+    Public Overloads Sub Calculate(ByVal i_eRegister As CFDataTopVent.ERegisterTyp, ByVal i_eELRegister As CFDataTopVent.EELRegisterTyp, ByVal dP_ZUL_Eingabe As Double, ByVal Filter As CCommon.EFilter, ByVal Schalldaempfer As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Zuluft As String)
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim dp_Register_Heizen As Double = 0
         Dim dp_Elektroregister As Double = 0
@@ -131,11 +131,11 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
         If i_eELRegister <> CFDataTopVent.EELRegisterTyp.NONE Then dp_Elektroregister = DataAsDbl("dp_Elektroregister")
 
         Dim dp_ZUL As Double
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim FilterFlagZUL As Integer
@@ -178,25 +178,25 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     ''' Four air paths. Outdoor and supply air are driven by the supply pressure drop, exhaust and
     ''' extract air by the exhaust pressure drop, and each side is capped separately.
     ''' </summary>
-    Public Overloads Sub Calculate(ByVal dP_ZUL As Double, ByVal dP_FOL As Double, ByVal SchalldaempferAussen As Boolean, ByVal SchalldaempferInnen As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Fortluft As String, ByVal i_strSchalldruck_Abluft As String, ByVal i_strSchalldruck_Zuluft As String)
+    Public Overloads Sub Calculate(ByVal dP_ZUL_Eingabe As Double, ByVal dP_FOL_Eingabe As Double, ByVal SchalldaempferAussen As Boolean, ByVal SchalldaempferInnen As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Fortluft As String, ByVal i_strSchalldruck_Abluft As String, ByVal i_strSchalldruck_Zuluft As String)
         'Calculate
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim dp_ZUL As Double
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim dp_FOL_Max_Optionen As Double = DataAsDbl("dp_FOL_Max_Optionen")
         Dim dp_FOL As Double
         ' Same one-decimal comparison as for supply air, with its own maximum and hint.
-        If Math.Round(dP_FOL, 1) > Math.Round(dp_FOL_Max_Optionen, 1) Then
+        If Math.Round(dP_FOL_Eingabe, 1) > Math.Round(dp_FOL_Max_Optionen, 1) Then
             dp_FOL = dp_FOL_Max_Optionen
             AddHinweis("HinweisFOL_Max", CFormatHelper.Format(dp_FOL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_FOL = dP_FOL
+            dp_FOL = dP_FOL_Eingabe
         End If
 
         Dim Lp_AUL_Nom As Double = DataAsDbl("Lp_AUL_Nom")
@@ -284,7 +284,7 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     End Sub
 
     <Obsolete("not supported anymore, use standard function")>
-    Public Overloads Sub Calculate(ByVal i_eRegister As CFDataRoofVent.ERegisterTyp, ByVal i_eELRegister As CFDataRoofVent.EELRegisterTyp, ByVal dP_ZUL As Double, ByVal dP_FOL As Double, ByVal SchalldaempferAussen As Boolean, ByVal SchalldaempferInnen As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Fortluft As String, ByVal i_strSchalldruck_Abluft As String, ByVal i_strSchalldruck_Zuluft As String)
+    Public Overloads Sub Calculate(ByVal i_eRegister As CFDataRoofVent.ERegisterTyp, ByVal i_eELRegister As CFDataRoofVent.EELRegisterTyp, ByVal dP_ZUL_Eingabe As Double, ByVal dP_FOL_Eingabe As Double, ByVal SchalldaempferAussen As Boolean, ByVal SchalldaempferInnen As Boolean, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Fortluft As String, ByVal i_strSchalldruck_Abluft As String, ByVal i_strSchalldruck_Zuluft As String)
         'Calculate
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim dp_Register_Heizen As Double = 0
@@ -293,20 +293,20 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
         If i_eELRegister <> CFDataRoofVent.EELRegisterTyp.NONE Then dp_Elektroregister = DataAsDbl("dp_Elektroregister")
 
         Dim dp_ZUL As Double
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim dp_FOL_Max_Optionen As Double = DataAsDbl("dp_FOL_Max_Optionen")
         Dim dp_FOL As Double
-        If Math.Round(dP_FOL, 1) > Math.Round(dp_FOL_Max_Optionen, 1) Then
+        If Math.Round(dP_FOL_Eingabe, 1) > Math.Round(dp_FOL_Max_Optionen, 1) Then
             dp_FOL = dp_FOL_Max_Optionen
             AddHinweis("HinweisFOL_Max", CFormatHelper.Format(dp_FOL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_FOL = dP_FOL
+            dp_FOL = dP_FOL_Eingabe
         End If
 
         Dim Lp_AUL_Nom As Double = DataAsDbl("Lp_AUL_Nom")
@@ -369,14 +369,14 @@ Public Class CFSchalldatenBase : Inherits CFCalculateResults
     ''' Outdoor and supply levels share the supply pressure term. The outlet level is stored from
     ''' the data unchanged.
     ''' </summary>
-    Public Overloads Sub Calculate(ByVal dP_ZUL As Double, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Zuluft As String, ByVal i_strSchalldruck_Quellluftauslass As String)
+    Public Overloads Sub Calculate(ByVal dP_ZUL_Eingabe As Double, ByVal Luftvolumenfaktor As Double, ByVal i_strSchalldruck_Aussenluft As String, ByVal i_strSchalldruck_Zuluft As String, ByVal i_strSchalldruck_Quellluftauslass As String)
         Dim dp_ZUL_Max_Optionen As Double = DataAsDbl("dp_ZUL_Max_Optionen")
         Dim dp_ZUL As Double
-        If Math.Round(dP_ZUL, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
+        If Math.Round(dP_ZUL_Eingabe, 1) > Math.Round(dp_ZUL_Max_Optionen, 1) Then
             dp_ZUL = dp_ZUL_Max_Optionen
             AddHinweis("HinweisZUL_Max", CFormatHelper.Format(dp_ZUL_Max_Optionen, CFormatHelper.EStdFormat.Strom))
         Else
-            dp_ZUL = dP_ZUL
+            dp_ZUL = dP_ZUL_Eingabe
         End If
 
         Dim Lp_AUL_Nom As Double = DataAsDbl("Lp_AUL_Nom")
