@@ -1,7 +1,7 @@
 ''' <summary>
-''' Base of the plate heat exchanger steps. The nominal heat-recovery ratio of a unit holds for dry
-''' air; the corrections here add the effect of moisture that condenses in the exchanger, for an
-''' exchanger of the unit's reference ratio RWZ_Ref (the callers scale them by RWZ_Nom / RWZ_Ref).
+''' Base of the plate heat exchanger steps. The nominal heat-recovery ratio RWZ_Nom of a unit
+''' holds for dry air; the corrections here add the effect of moisture that condenses in the
+''' exchanger (the callers scale them by RWZ_Nom / RWZ_Ref).
 ''' </summary>
 Public Class CFPWTBase
     Inherits CFCalculateResults
@@ -32,19 +32,20 @@ Public Class CFPWTBase
     End Function
 
     ''' <summary>
-    ''' The warm stream (T_Warm, Rh_Warm in %) leaves the reference exchanger at
-    ''' T_Warm - RWZ_Ref · (T_Warm - T_Kalt). The moisture above saturation there condenses; its
-    ''' heat, as a temperature, is shared between the streams by RWZ_Ref · (1 - RWZ_Ref) and
-    ''' related to the temperature difference.
+    ''' The warm stream (T_Warm, Rh_Warm in %) leaves the exchanger at
+    ''' T_Warm - RWZ_Nom · (T_Warm - T_Kalt). The moisture above saturation there condenses; its
+    ''' heat, as a temperature, is shared between the streams by RWZ_Nom · (1 - RWZ_Nom) and
+    ''' related to the temperature difference. Example: exhaust 20 °C at 40 %, outdoor -12 °C and
+    ''' RWZ_Nom 0.75 give about +0.04.
     ''' </summary>
     Private Function GetKondensationsKorrektur(ByVal T_Warm As Double, ByVal Rh_Warm As Double, ByVal T_Kalt As Double) As Double
         If T_Warm <= T_Kalt Then Return 0
-        Dim RWZ_Ref As Double = DataAsDbl("RWZ_Ref")
-        Dim T_Aus As Double = T_Warm - RWZ_Ref * (T_Warm - T_Kalt)
+        Dim RWZ_Nom As Double = DataAsDbl("RWZ_Nom")
+        Dim T_Aus As Double = T_Warm - RWZ_Nom * (T_Warm - T_Kalt)
         Dim x_Ein As Double = GetX(T_Warm, Rh_Warm)
         Dim dx As Double = Math.Max(0, x_Ein - GetX(T_Aus, 100))
         Dim dT_Kondensation As Double = VERDAMPFUNGSWAERME * dx / CConstants.WAERMEKAPAZITAET_LUFT
-        Return RWZ_Ref * (1 - RWZ_Ref) * dT_Kondensation / (T_Warm - T_Kalt)
+        Return RWZ_Nom * (1 - RWZ_Nom) * dT_Kondensation / (T_Warm - T_Kalt)
     End Function
 
     ''' <summary>

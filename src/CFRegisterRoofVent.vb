@@ -816,7 +816,7 @@ End Class
 
 ''' <summary>
 ''' Cooling coil for LKW roof units. It reads only the cooling and condensate tables of
-''' CFRegisterBaseRoofVentK, so columns 6 to 9 are the only ones it can reach.
+''' CFRegisterBaseRoofVentLW, so columns 6 to 9 are the only ones it can reach.
 ''' </summary>
 Public Class CFRegisterLKW
   Inherits CFRegisterCooling
@@ -865,15 +865,15 @@ Public Class CFRegisterLKW
   ''' all of them.
   ''' </summary>
   Protected Overrides Function GetValueZuluftTemperatur(ByVal i_strKey As String) As Double
-    Return CFRegisterBaseRoofVentK.dicK_ZuluftTemperatur_Kuehlen.Value(i_strKey, GetIndex)
+    Return CFRegisterBaseRoofVentLW.dicK_ZuluftTemperatur_Kuehlen.Value(i_strKey, GetIndex)
   End Function
 
   Protected Overrides Function GetValueKondensatMenge(ByVal i_strKey As String) As Double
-    Return CFRegisterBaseRoofVentK.dicK_KondensatMenge.Value(i_strKey, GetIndex)
+    Return CFRegisterBaseRoofVentLW.dicK_KondensatMenge.Value(i_strKey, GetIndex)
   End Function
 
   Protected Overrides Function GetValueDruckverlustWasser(ByVal i_strKey As String) As Double
-    Return CFRegisterBaseRoofVentK.dicK_DruckverlustWasser_Kuehlen.Value(i_strKey, GetIndex)
+    Return CFRegisterBaseRoofVentLW.dicK_DruckverlustWasser_Kuehlen.Value(i_strKey, GetIndex)
   End Function
 
   ''' <summary>
