@@ -134,7 +134,7 @@ Public Class CalculateTests
         Assert.True(oSize9(0).ValueDbl("Kuehlleistung_sensibel") > 0)
 
         ' An air flow below V_min is raised to it, with a note.
-        Dim oLow As CFInput = NewInput("SHC")
+        Dim oLow As CFInput = NewInput("CC")
         oLow.Input.SetValue("VolumenstromNominalBenutzen", False)
         oLow.Input.SetValue("EingabeVolumenstrom", 100)
         For Each oResult As CFCalculate.TResult In Calculate(oLow)
