@@ -18,7 +18,7 @@ Partial Public Class CFOutputDimensions
     ''' <summary>
     ''' Always Image, whatever the box currently contains.
     ''' </summary>
-    Public ReadOnly Property RtbType As CFRichTextBoxBase.ERtbType
+    Public ReadOnly Property RtbType As CFRichTextBoxBase.ERtbType Implements IOutput.RtbType
         Get
             Return CFRichTextBoxBase.ERtbType.Image
         End Get
@@ -38,6 +38,7 @@ Partial Public Class CFOutputDimensions
 
     Public Sub ClearData() Implements IOutput.ClearData
         Clear()
+        m_oRtbImage = Nothing
     End Sub
 
     ''' <summary>
@@ -58,11 +59,11 @@ Partial Public Class CFOutputDimensions
         End If
     End Function
 
-    Public Overrides Sub LockUpdates()
+    Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates
         MyBase.LockUpdates()
     End Sub
 
-    Public Overrides Sub UnlockUpdates()
+    Public Overrides Sub UnlockUpdates() Implements IOutput.UnlockUpdates
         MyBase.UnlockUpdates()
     End Sub
 

@@ -1142,7 +1142,7 @@ Public Class CFOutputInputData : Inherits CFRichTextBoxBase : Implements IOutput
         MyBase.New(i_nTabIndex, io_rtbText, CFRessourcenmanager.EResourceTypes.ResOutputInputData)
     End Sub
 
-    Public Overrides ReadOnly Property TabIndex As Integer
+    Public Overrides ReadOnly Property TabIndex As Integer Implements IOutput.TabIndex
         Get
             Return(MyBase.TabIndex)
         End Get
@@ -1157,13 +1157,13 @@ Public Class CFOutputInputData : Inherits CFRichTextBoxBase : Implements IOutput
         End Get
     End Property
 
-    Public Overrides ReadOnly Property RtbTextBox As RichTextBox
+    Public Overrides ReadOnly Property RtbTextBox As RichTextBox Implements IOutput.RtbTextBox
         Get
             Return(MyBase.RtbTextBox)
         End Get
     End Property
 
-    Public Overrides ReadOnly Property RtbImage As Image
+    Public Overrides ReadOnly Property RtbImage As Image Implements IOutput.RtbImage
         Get
             Return(MyBase.RtbImage)
         End Get
@@ -1220,11 +1220,11 @@ Public Class CFOutputInputData : Inherits CFRichTextBoxBase : Implements IOutput
     ''' <summary>
     ''' Only forwards to the base; pair each call with UnlockUpdates.
     ''' </summary>
-    Public Overrides Sub LockUpdates()
+    Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates
         MyBase.LockUpdates()
     End Sub
 
-    Public Overrides Sub UnlockUpdates()
+    Public Overrides Sub UnlockUpdates() Implements IOutput.UnlockUpdates
         MyBase.UnlockUpdates()
     End Sub
 

@@ -89,11 +89,11 @@ Partial Public Class CFOutputPDF
         Return String.Format("file:///{0}", url.AbsolutePath)
     End Function
 
-    Public Overrides Sub LockUpdates()
+    Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates
         MyBase.LockUpdates()
     End Sub
 
-    Public Overrides Sub UnlockUpdates()
+    Public Overrides Sub UnlockUpdates() Implements IOutput.UnlockUpdates
         MyBase.UnlockUpdates()
     End Sub
 

@@ -84,12 +84,12 @@ Public Class CFOutputSpecification
 
     End Function
 
-    Public Overrides Sub LockUpdates()
+    Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates
         MyBase.LockUpdates()
     End Sub
 
 
-    Public Overrides Sub UnlockUpdates()
+    Public Overrides Sub UnlockUpdates() Implements IOutput.UnlockUpdates
         MyBase.UnlockUpdates()
     End Sub
 
@@ -113,7 +113,7 @@ Public Class CFOutputSpecification
             ' Regional variants apply only when the program language is German. Every other
             ' language uses strIdSpec whatever i_eLanguage says.
             Select Case CFRessourcenmanager.GetInstance().GetLanguage
-                Case CFRessourcenmanager.ESprache.de
+                Case CFRessourcenmanager.ESprache.German
 
                     ' A sub-language outside these four leaves strID empty, which shows the
                     ' not-implemented text.
