@@ -35,7 +35,15 @@ Partial Public Class CFOutputDimensions
         Dim bReadOnly As Boolean = m_rtbText.ReadOnly
         m_rtbText.ReadOnly = False
         m_rtbText.Select(m_rtbText.TextLength, 0)
+        Dim nLength As Integer = m_rtbText.TextLength
         m_rtbText.Paste()
+        ' A box that takes no bitmap from the clipboard (Mono's) gets the picture as PNG in RTF.
+        If m_rtbText.TextLength = nLength Then
+            Using oStream As New IO.MemoryStream()
+                oImage.Save(oStream, Imaging.ImageFormat.Png)
+                m_rtbText.SelectedRtf = String.Format("{{\rtf1{{\pict\pngblip\picw{0}\pich{1} {2}}}}}", oImage.Width, oImage.Height, BitConverter.ToString(oStream.ToArray()).Replace("-", ""))
+            End Using
+        End If
         m_rtbText.ReadOnly = bReadOnly
         Return bFound
     End Function

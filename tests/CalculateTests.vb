@@ -8,7 +8,7 @@ Public Class CalculateTests
     ''' <summary>
     ''' The common panel's defaults (heating, cooling) and the unit panel's Input for the family.
     ''' </summary>
-    Private Shared Function NewInput(ByVal i_strUnit As String) As CFInput
+    Friend Shared Function NewInput(ByVal i_strUnit As String) As CFInput
         Dim oDevice As New CCommon.TDeviceDescription(CCommon.GetFullPath(i_strUnit))
         Dim oInput As New CFInput(oDevice)
         Dim d As CDictObject = oInput.Input
@@ -45,7 +45,7 @@ Public Class CalculateTests
         Return oInput
     End Function
 
-    Private Shared Function Calculate(ByVal i_oInput As CFInput) As List(Of CFCalculate.TResult)
+    Friend Shared Function Calculate(ByVal i_oInput As CFInput) As List(Of CFCalculate.TResult)
         Dim oCalculate As New CFCalculate(i_oInput)
         oCalculate.Calculate()
         Return oCalculate.GetResults()
