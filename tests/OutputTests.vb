@@ -80,4 +80,107 @@ Public Class OutputTests
         m_oRes.SetLanguage("DE")
         Assert.Contains("Ausschreibungstext des Gerätetyps RP", Fill(FirstResult("RP"), CFRessourcenmanager.ESubLanguage.AT)(3))
     End Sub
+
+    <Fact>
+    Public Sub OverviewListsEveryResultWithTheMaskColumnsAndHints()
+        Dim oGrid As New DataGridView With {.AllowUserToAddRows = False}
+        oGrid.Columns.AddRange(Enumerable.Range(0, 11).Select(Function(i) New DataGridViewTextBoxColumn()).ToArray())
+        Dim oOverview As New CFGridOverview(oGrid)
+        Dim oInput As CFInput = CalculateTests.NewInput("RH")
+        Dim oResults As List(Of CFCalculate.TResult) = CalculateTests.Calculate(oInput)
+
+        Assert.True(oOverview.FillOverview(CType(oInput.Input.Value("Device"), CCommon.TDeviceDescription), oResults))
+        Assert.Equal(oResults.Select(Function(r) r.oResults.Value("Gtyp")), oGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value))
+        Assert.Equal(oResults(0).oResults.Value("Heizleistung"), oGrid.Rows(0).Cells(5).Value)
+        Assert.Equal({True, True, False, False, False, True, False, True, False, True, False}, oGrid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Visible).ToArray())
+        Dim oHinweise As List(Of CFCalculateResults.CHinweis) = CType(oResults(0).oResults.Value("Hinweis"), List(Of CFCalculateResults.CHinweis))
+        Assert.Equal(String.Concat(oHinweise.Select(Function(h) h.HinweisId & ";")), oGrid.Rows(0).Cells(10).Value)
+        Assert.Equal("Risk of icing in the heat exchanger;", oGrid.Rows(0).Cells(9).Value)
+
+        ' A language change re-reads headers and hint texts from the ids the row keeps.
+        m_oRes.SetLanguage("DE")
+        oOverview.UpdateLanguage()
+        Assert.Equal("Bemerkung", oGrid.Columns(9).HeaderText)
+        Assert.NotEqual("Risk of icing in the heat exchanger;", oGrid.Rows(0).Cells(9).Value)
+        Assert.EndsWith(";", CStr(oGrid.Rows(0).Cells(9).Value))
+
+        ' The fan speed column shows the speed's text; an unknown device fills nothing.
+        oInput = CalculateTests.NewInput("TH")
+        Assert.True(oOverview.FillOverview(CType(oInput.Input.Value("Device"), CCommon.TDeviceDescription), CalculateTests.Calculate(oInput)))
+        Assert.True(oGrid.Columns(3).Visible)
+        Assert.Equal(CCommon.GetFanSpeedAsText(CCommon.EFanSpeed.Speed2), oGrid.Rows(0).Cells(3).Value)
+        Assert.False(oOverview.FillOverview(New CCommon.TDeviceDescription(""), CalculateTests.Calculate(oInput)))
+        Assert.Equal(0, oGrid.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CopyToClipBoardCopiesTheTabOfTheIndex()
+        ' The PDF tab: Mono's SelectAll selects nothing in a box whose text ends in a line break.
+        Dim arstrTabs As String() = Fill(FirstResult("TH"))
+        Assert.True(m_oOutput.CopyToClipBoard(7))
+        Assert.Equal(arstrTabs(7), Clipboard.GetText())
+        Assert.False(m_oOutput.CopyToClipBoard(8))
+    End Sub
+
+    ''' <summary>
+    ''' Runs i_oAction while a timer answers the dialogs it opens: the save dialog's name
+    ''' i_strName becomes i_strSaveAs, and each message box is closed and its caption kept in o_lstCaptions.
+    ''' </summary>
+    Private Shared Function WithDialogs(ByVal i_oAction As Func(Of Boolean), ByVal i_strName As String, ByVal i_strSaveAs As String, ByVal o_lstCaptions As List(Of String)) As Boolean
+        Using oTimer As New Timer With {.Interval = 100}
+            AddHandler oTimer.Tick,
+                Sub()
+                    For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        Dim oSave As Button = oForm.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
+                        If oSave Is Nothing Then
+                            o_lstCaptions.Add(oForm.Text)
+                            oForm.Close()
+                        Else
+                            oForm.Controls.OfType(Of ComboBox).First(Function(c) c.Text = i_strName).Text = i_strSaveAs
+                            oSave.PerformClick()
+                        End If
+                    Next
+                End Sub
+            oTimer.Start()
+            Return i_oAction()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ExportCopiesTheUnitFilesAndWarnsOfMissingOnes()
+        Dim strFolder As String = Path.Combine(Application.StartupPath, CFExportDXFFile.FILE_DIRECTORY)
+        Dim bMadeFolder As Boolean = Not Directory.Exists(strFolder)
+        Dim strTarget As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim arstrMade As String() = {Path.Combine(strFolder, "TH-6A.dxf"), Path.Combine(strFolder, "TH-6A.pdf")}
+        Directory.CreateDirectory(strFolder)
+        Directory.CreateDirectory(strTarget)
+        Try
+            For Each strFile As String In arstrMade
+                File.WriteAllText(strFile, Path.GetExtension(strFile))
+            Next
+            Dim lstCaptions As New List(Of String)
+            Dim strPrefix As String = Path.Combine(strTarget, "TH")
+            Assert.False(WithDialogs(Function() CFExportDXFFile.ExportFiles(CCommon.EFamilies.TopVent, "TH-6A", True, True, True), "TH-6A", strPrefix, lstCaptions))
+
+            Assert.Equal(".dxf", File.ReadAllText(strPrefix & "_TH-6A.dxf"))
+            Assert.Equal(".pdf", File.ReadAllText(strPrefix & "_TH-6A.pdf"))
+            Assert.False(File.Exists(strPrefix & "_TH-6A.stp"))
+            Assert.Equal({"Invalid path!"}, lstCaptions)
+
+            Dim dicMissing As New Dictionary(Of String, String)
+            Dim strReport As String = CFExportDXFFile.CheckExportFiles(CCommon.EFamilies.TopVent, "TH-6A", dicMissing)
+            Assert.Equal({"ok:" & arstrMade(0), "??:" & Path.Combine(strFolder, "TH-6A.stp"), "ok:" & arstrMade(1)}, strReport.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
+            Assert.Equal({Path.Combine(strFolder, "TH-6A.stp")}, dicMissing.Keys)
+            Assert.Equal("!!:<empty>", CFExportDXFFile.CheckExportFiles(CCommon.EFamilies.TopVent, "XX-1", dicMissing).Split({vbCrLf}, StringSplitOptions.None)(0))
+
+            ' The PDF tab links the unit's data sheet.
+            Assert.Equal(New Uri(arstrMade(1)).AbsolutePath, Fill(FirstResult("TH"))(7).Replace("file:///", ""))
+        Finally
+            For Each strFile As String In arstrMade
+                File.Delete(strFile)
+            Next
+            If bMadeFolder Then Directory.Delete(strFolder)
+            Directory.Delete(strTarget, True)
+        End Try
+    End Sub
 End Class
