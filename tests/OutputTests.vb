@@ -172,6 +172,11 @@ Public Class OutputTests
             Assert.Equal({"ok:" & arstrMade(0), "??:" & Path.Combine(strFolder, "TH-6A.stp"), "ok:" & arstrMade(1)}, strReport.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
             Assert.Equal({Path.Combine(strFolder, "TH-6A.stp")}, dicMissing.Keys)
             Assert.Equal("!!:<empty>", CFExportDXFFile.CheckExportFiles(CCommon.EFamilies.TopVent, "XX-1", dicMissing).Split({vbCrLf}, StringSplitOptions.None)(0))
+            ' Every unit's drawing is in the Dimensions resource, but for the size-10 DHV and NHV.
+            Dim strAll As String = CFExportDXFFile.CheckAllExportFiles()
+            Dim arstrNoDrawing As String() = strAll.Substring(strAll.IndexOf("Missing Images summary:")).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal({"DHV-10/A - ", "DHV-10/B - ", "DHV-10/C - ", "NHV-10/A - ", "NHV-10/B - ", "NHV-10/C - "}, arstrNoDrawing.Skip(1).OrderBy(Function(l) l))
+
 
             ' The PDF tab links the unit's data sheet.
             Assert.Equal(New Uri(arstrMade(1)).AbsolutePath, Fill(FirstResult("TH"))(7).Replace("file:///", ""))
