@@ -309,9 +309,13 @@ Public Class CFGridOverview
                 ' HinweiseText get "" here, and UpdateLanguage fills them later from the
                 ' hidden Drehzahl and HinweiseIds columns. Mask entry 3 lands in column
                 ' Drehzahl, not DrehzahlText.
-                m_grdGrid.Rows.Add(New Object() {oRes.nIndex, GetValue(oRes, i_arstrMask(1)), GetValue(oRes, i_arstrMask(2)), "", _
+                ' The row gets its values before it is added: Mono's Rows.Add(values) adds the
+                ' row (and raises SelectionChanged) before it sets them.
+                Dim oRow As New DataGridViewRow
+                oRow.CreateCells(m_grdGrid, New Object() {oRes.nIndex, GetValue(oRes, i_arstrMask(1)), GetValue(oRes, i_arstrMask(2)), "", _
                                   GetValue(oRes, i_arstrMask(3)), GetValue(oRes, i_arstrMask(5)), GetValue(oRes, i_arstrMask(6)), _
                                   GetValue(oRes, i_arstrMask(7)), GetValue(oRes, i_arstrMask(8)), "", GetHinweisIds(oRes)})
+                m_grdGrid.Rows.Add(oRow)
 
                 Dim oDevice As CCommon.TDeviceDescription = CType(oRes.oInput.Input.Value("Device"), CCommon.TDeviceDescription)
 

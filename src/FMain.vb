@@ -84,8 +84,15 @@ Partial Public Class FMain
 
     'Form overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing AndAlso components IsNot Nothing Then
-            components.Dispose()
+        If disposing Then
+            RemoveHandler CFRessourcenmanager.GetInstance.LanguageChanged, AddressOf HandleLanguageChanged
+            RemoveHandler CFPortfolioManager.GetInstance.PortfolioChanged, AddressOf HandlePortfolioChanged
+            ' Rows are cleared while the outputs still exist: Mono raises SelectionChanged when a
+            ' grid with rows is disposed.
+            m_oFacGridOverview.Clear()
+            If components IsNot Nothing Then
+                components.Dispose()
+            End If
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -174,12 +174,26 @@ Public Class UInputNumeric
     Public Function ValidateInput() As Boolean Implements IInput.ValidateInput
         Dim bOK As Boolean = True
         If m_bShow1 AndAlso m_bEnable1 Then
-            bOK = edValue1.IsInRange(m_adLimits(0), m_adLimits(1))
+            bOK = CheckValue(edValue1, m_adLimits(0), m_adLimits(1))
         End If
         If m_bShow2 AndAlso m_bEnable2 Then
-            bOK = bOK And edValue2.IsInRange(m_adLimits(3), m_adLimits(4))
+            bOK = bOK And CheckValue(edValue2, m_adLimits(3), m_adLimits(4))
         End If
         Return bOK
+    End Function
+
+    ''' <summary>
+    ''' A value outside its range is reported with the program's message MsgUngueltigeEingabe
+    ''' (field, range) and refused.
+    ''' </summary>
+    Private Function CheckValue(ByVal i_edValue As UNumericEdit, ByVal i_dMin As Double, ByVal i_dMax As Double) As Boolean
+        If i_edValue.IsInRange(i_dMin, i_dMax) Then
+            Return True
+        End If
+        Dim oRes As CFRessourcenmanager = CFRessourcenmanager.GetInstance()
+        Dim strRange As String = String.Format("{0} .. {1} {2}", i_dMin, i_dMax, lblUnit.Text)
+        MessageBox.Show(String.Format(oRes.GetText("MsgUngueltigeEingabe", CFRessourcenmanager.EResourceTypes.ResText), LabelDesription.Text, strRange), oRes.GetText("TitelProgramm", CFRessourcenmanager.EResourceTypes.ResText), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Return False
     End Function
 
     Public Function SetDefault() As Boolean Implements IInput.SetDefault

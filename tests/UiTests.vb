@@ -44,10 +44,12 @@ Public Class UiTests
             Dim oLoss As UInputNumeric = Part(Of UInputNumeric)(oMask, "uZusDruckverlust")
             oLoss.edValue1.Value = 350
             Assert.True(oMask.ValidateInput())
+            Dim lstCaptions As New List(Of String)
             oLoss.edValue1.Value = 351
-            Assert.False(oMask.ValidateInput())
+            Assert.False(Answering(Function() oMask.ValidateInput(), lstCaptions))
             oLoss.edValue1.Text = "abc"
-            Assert.False(oMask.ValidateInput())
+            Assert.False(Answering(Function() oMask.ValidateInput(), lstCaptions))
+            Assert.Equal(2, lstCaptions.Count)
         End Using
     End Sub
 
