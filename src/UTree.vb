@@ -89,7 +89,8 @@ Public Class UTree
     Protected Overrides Sub OnAfterSelect(ByVal e As TreeViewEventArgs)
         MyBase.OnAfterSelect(e)
         If Not m_bSelecting AndAlso Not IsNothing(e.Node) Then
-            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(e.Node.FullPath))
+            ' A group node is no device: it hands on "", which TDeviceDescription reads as none.
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(If(CurrentNode, "")))
         End If
     End Sub
 

@@ -122,6 +122,9 @@ Public Class FMainTests
                 Assert.Equal(CCommon.GetFullPath("RH"), oMain.tvDevices.CurrentNode)
                 oMain.tvDevices.CurrentNode = CCommon.GetFullPath("DHV")
                 Assert.NotEqual(CCommon.GetFullPath("DHV"), oMain.tvDevices.CurrentNode)
+                ' A group node is no unit type: the inputs go away.
+                oMain.tvDevices.SelectedNode = oMain.tvDevices.Nodes(0)
+                Assert.False(oMain.tblCommon.Visible)
             End Using
         Finally
             CCommon.DATE_EXPIRED = datExpired
