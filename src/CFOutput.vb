@@ -106,7 +106,8 @@ Public Class CFOutput
                         Return True
                     End If
 
-                    oOutput.RtbTextBox.SelectAll()
+                    ' Mono's SelectAll selects nothing right after text was appended.
+                    oOutput.RtbTextBox.Select(0, oOutput.RtbTextBox.TextLength)
 
                     oOutput.RtbTextBox.Copy()
 

@@ -28,7 +28,7 @@ Public Class FMainTests
     End Function
 
     <Fact>
-    Public Sub PickCalculateAndShowTheTechnicalData()
+    Public Sub PickCalculateShowAndCopyTheTechnicalData()
         Using oMain As FMain = Start("")
             oMain.tvDevices.CurrentNode = CCommon.GetFullPath("RH")
             Assert.True(oMain.tblCommon.Visible)
@@ -43,6 +43,8 @@ Public Class FMainTests
             Assert.Contains(strGtyp, oMain.rtbOutTechnicalData.Text)
             Assert.Contains(CStr(oMain.grdOverview.Rows(1).Cells(6).Value), oMain.rtbOutTechnicalData.Text)
             Assert.DoesNotContain("(?", oMain.rtbOutTechnicalData.Text)
+            oMain.bnCopyCurrent.PerformClick()
+            Assert.Equal(oMain.rtbOutTechnicalData.Text, Clipboard.GetText())
         End Using
     End Sub
 
