@@ -34,6 +34,10 @@ Public Class UTabControl
             Else
                 TabPages.Remove(i_oPage)
             End If
+            ' Mono shows no page after the selected one is taken out or another put at its index.
+            For Each oPage As TabPage In TabPages
+                DirectCast(oPage, Control).Visible = oPage Is SelectedTab
+            Next
         End Set
     End Property
 

@@ -124,6 +124,11 @@ Public Class FMainTests
                 Assert.Equal(CCommon.GetFullPath("RH"), oMain.tvDevices.CurrentNode)
                 oMain.tvDevices.CurrentNode = CCommon.GetFullPath("DHV")
                 Assert.NotEqual(CCommon.GetFullPath("DHV"), oMain.tvDevices.CurrentNode)
+                ' TopVent THC has the second common tab in place of the first, and back.
+                oMain.tvDevices.CurrentNode = CCommon.GetFullPath("THC")
+                Assert.True(oMain.tblCommon2.Visible)
+                oMain.tvDevices.CurrentNode = CCommon.GetFullPath("RH")
+                Assert.True(oMain.tblCommon.Visible)
                 ' A group node is no unit type: the inputs go away.
                 oMain.tvDevices.SelectedNode = oMain.tvDevices.Nodes(0)
                 Assert.False(oMain.tblCommon.Visible)
