@@ -277,6 +277,8 @@ Public Class CFGridOverview
                 oRow.Cells(CInt(EColOverview.HinweiseText)).Value = strHinweise
             End If
         Next
+        ' Mono repaints no column header when its text changes.
+        m_grdGrid.Invalidate()
     End Sub
 
     ''' <summary>
