@@ -28,7 +28,7 @@ Public Class FMainTests
     End Function
 
     <Fact>
-    Public Sub PickCalculateAndShowTheTechnicalData()
+    Public Sub PickCalculateShowAndCopyTheTechnicalData()
         Using oMain As FMain = Start("")
             oMain.tvDevices.CurrentNode = CCommon.GetFullPath("RH")
             Assert.True(oMain.tblCommon.Visible)
@@ -43,6 +43,8 @@ Public Class FMainTests
             Assert.Contains(strGtyp, oMain.rtbOutTechnicalData.Text)
             Assert.Contains(CStr(oMain.grdOverview.Rows(1).Cells(6).Value), oMain.rtbOutTechnicalData.Text)
             Assert.DoesNotContain("(?", oMain.rtbOutTechnicalData.Text)
+            oMain.bnCopyCurrent.PerformClick()
+            Assert.Equal(oMain.rtbOutTechnicalData.Text, Clipboard.GetText())
         End Using
     End Sub
 
@@ -122,6 +124,11 @@ Public Class FMainTests
                 Assert.Equal(CCommon.GetFullPath("RH"), oMain.tvDevices.CurrentNode)
                 oMain.tvDevices.CurrentNode = CCommon.GetFullPath("DHV")
                 Assert.NotEqual(CCommon.GetFullPath("DHV"), oMain.tvDevices.CurrentNode)
+                ' TopVent THC has the second common tab in place of the first, and back.
+                oMain.tvDevices.CurrentNode = CCommon.GetFullPath("THC")
+                Assert.True(oMain.tblCommon2.Visible)
+                oMain.tvDevices.CurrentNode = CCommon.GetFullPath("RH")
+                Assert.True(oMain.tblCommon.Visible)
                 ' A group node is no unit type: the inputs go away.
                 oMain.tvDevices.SelectedNode = oMain.tvDevices.Nodes(0)
                 Assert.False(oMain.tblCommon.Visible)
