@@ -122,30 +122,6 @@ Public Class OutputTests
         Assert.False(m_oOutput.CopyToClipBoard(8))
     End Sub
 
-    ''' <summary>
-    ''' Runs i_oAction while a timer answers the dialogs it opens: the save dialog's name
-    ''' i_strName becomes i_strSaveAs, and each message box is closed and its caption kept in o_lstCaptions.
-    ''' </summary>
-    Private Shared Function WithDialogs(ByVal i_oAction As Func(Of Boolean), ByVal i_strName As String, ByVal i_strSaveAs As String, ByVal o_lstCaptions As List(Of String)) As Boolean
-        Using oTimer As New Timer With {.Interval = 100}
-            AddHandler oTimer.Tick,
-                Sub()
-                    For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        Dim oSave As Button = oForm.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
-                        If oSave Is Nothing Then
-                            o_lstCaptions.Add(oForm.Text)
-                            oForm.Close()
-                        Else
-                            oForm.Controls.OfType(Of ComboBox).First(Function(c) c.Text = i_strName).Text = i_strSaveAs
-                            oSave.PerformClick()
-                        End If
-                    Next
-                End Sub
-            oTimer.Start()
-            Return i_oAction()
-        End Using
-    End Function
-
     <Fact>
     Public Sub ExportCopiesTheUnitFilesAndWarnsOfMissingOnes()
         Dim strFolder As String = Path.Combine(Application.StartupPath, CFExportDXFFile.FILE_DIRECTORY)
@@ -160,7 +136,7 @@ Public Class OutputTests
             Next
             Dim lstCaptions As New List(Of String)
             Dim strPrefix As String = Path.Combine(strTarget, "TH")
-            Assert.False(WithDialogs(Function() CFExportDXFFile.ExportFiles(CCommon.EFamilies.TopVent, "TH-6A", True, True, True), "TH-6A", strPrefix, lstCaptions))
+            Assert.False(Answering(Function() CFExportDXFFile.ExportFiles(CCommon.EFamilies.TopVent, "TH-6A", True, True, True), lstCaptions, strPrefix))
 
             Assert.Equal(".dxf", File.ReadAllText(strPrefix & "_TH-6A.dxf"))
             Assert.Equal(".pdf", File.ReadAllText(strPrefix & "_TH-6A.pdf"))
