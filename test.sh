@@ -8,8 +8,11 @@ dotnet build tests/MilazoRenteRa.Tests.vbproj -nologo -v q || { echo "0 passed, 
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 result=tests/bin/TestResults.xml
 rm -f "$result"
-xvfb-run -a mono "$runner" tests/bin/Debug/net48/MilazoRenteRa.Tests.dll -xml "$result" -parallel none "$@"
+# A home folder of its own: the settings the tests write (Mono's registry) stay out of the user's.
+home=$(mktemp -d)
+HOME="$home" xvfb-run -a mono "$runner" tests/bin/Debug/net48/MilazoRenteRa.Tests.dll -xml "$result" -parallel none "$@"
 code=$?
+rm -rf "$home"
 if [ -f "$result" ]; then
   python3 - "$result" <<'PY'
 import sys, xml.etree.ElementTree as ET

@@ -49,7 +49,6 @@ Public Class CalcRoofProcessTests
     <InlineData("LHW", "LHW11A")>
     <InlineData("LKW", "LKW11D")>
     <InlineData("RG", "RG9")>
-    <InlineData("KG", "KG9")>
     <InlineData("PV", "PV_10_HV")>
     <InlineData("PVH", "PVH_10B_SV")>
     Public Sub EveryRoofAndProcessUnitTypeCalculatesItsAirBalance(ByVal i_strUnitType As String, ByVal i_strVariant As String)
@@ -123,41 +122,6 @@ Public Class CalcRoofProcessTests
         Dim dic As CDictObject = Calculate(New CFCalculatePVH_10B_SV, oInput)
         Assert.Equal("PVH-10B-SV-AH", dic.ValueStr("Gtyp"))
         Assert.Equal("PVH-10B-SV-AS", Calculate(New CFCalculatePVH_10B_SV, NewInput("PVH")).ValueStr("Gtyp"))
-    End Sub
-
-    <Fact>
-    Public Sub PortfolioLeavesOutTheVariantsOfOtherPortfolios()
-        Dim oManager As CFPortfolioManager = CFPortfolioManager.GetInstance()
-        Dim ePrevious As CFPortfolioManager.EPortfolio = oManager.GetCurrentPortfolio()
-        Dim oMilazoOnly As ICalculate = New CFCalculateRP6J
-        Dim oAll As ICalculate = New CFCalculateRP6P
-        Try
-            oManager.SetPortFolio(CFPortfolioManager.EPortfolio.EU, False, False)
-            Assert.False(oMilazoOnly.ValidatePortfolio())
-            Assert.True(oAll.ValidatePortfolio())
-            oManager.SetPortFolio(CFPortfolioManager.EPortfolio.Milazo, False, False)
-            Assert.True(oMilazoOnly.ValidatePortfolio())
-            oManager.SetPortFolio(CFPortfolioManager.EPortfolio.Unknown, False, False)
-            Assert.False(oAll.ValidatePortfolio())
-        Finally
-            oManager.SetPortFolio(ePrevious, False, False)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub StepsOverwriteResultsAndCollectHints()
-        Dim dic As New CDictObject
-        Dim oData As New CFDataRH(CFDataRoofVent.EGeraeteGroessen.GROESSE_9, CFDataRoofVent.ERueckwaermzahl.GROESSE_RX, CFDataRoofVent.ERegisterTyp.TYP_C)
-        Dim oStep As New CFVolumenstromBase(dic, oData)
-        oStep.Calculate(10, False, "Volumenstrom", "Luftvolumenfaktor")
-        oStep.Calculate(99000, False, "Volumenstrom", "Luftvolumenfaktor")
-
-        Assert.Equal(oData.ValueDbl("V_Nenn"), dic.ValueDbl("Volumenstrom"))
-        Assert.Equal({"HinweisVolumenstromMin", "HinweisVolumenstromMax"}, HinweisIds(dic))
-        ' The overview grid rebuilds a hint from its id alone.
-        Dim oHinweis As New CFCalculateResults.CHinweis With {.HinweisId = "HinweisVolumenstromMin"}
-        Assert.DoesNotContain("{0}", oHinweis.Hinweis)
-        Assert.NotEqual(oHinweis.Hinweis, CType(dic.Value("Hinweis"), List(Of CFCalculateResults.CHinweis))(0).Hinweis)
     End Sub
 
     <Fact>

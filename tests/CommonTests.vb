@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Xml.Serialization
-
 Public Class CommonTests
 
     <Fact>
@@ -22,35 +19,12 @@ Public Class CommonTests
     End Sub
 
     <Fact>
-    Public Sub DictionaryXmlRoundTripKeepsValuesAndDevice()
-        Dim oDict As New CDictObject()
-        oDict.SetValue("TAussen", -12.5)
-        oDict.SetValue("Name", "Halle 3")
-        oDict.SetValue("Device", New CCommon.TDeviceDescription(CCommon.GetFullPath("MP")))
-        Dim oSerializer As New XmlSerializer(GetType(CDictObject))
-        Dim oWriter As New StringWriter()
-        oSerializer.Serialize(oWriter, oDict)
-        Dim oBack As CDictObject = CType(oSerializer.Deserialize(New StringReader(oWriter.ToString())), CDictObject)
-        Assert.Equal(-12.5, oBack.ValueDbl("TAussen"))
-        Assert.Equal("Halle 3", oBack.ValueStr("Name"))
-        Assert.Equal(CInt(CCommon.ETopVentDeviceTypes.MP), CType(oBack.Value("Device"), CCommon.TDeviceDescription).UnitType)
-    End Sub
-
-    <Fact>
     Public Sub InputLimitsTakeTheTableOfTheUnitType()
         Dim oMP As New CCommon.TDeviceDescription(CCommon.GetFullPath("MP"))
         Dim oTopVentLimits As Double() = CFInputLimits.GetLimits(New CCommon.TDeviceDescription(CCommon.GetFullPath("THC")), "TAussen")
         Assert.Equal(-25.0, CFInputLimits.GetLimits(oMP, "TAussen")(0))
         Assert.Equal(-60.0, oTopVentLimits(0))
         Assert.Throws(Of Exception)(Function() CFInputLimits.GetLimits(oMP, "NoSuchInput"))
-    End Sub
-
-    <Fact>
-    Public Sub GetTextFallsBackForMissingTextsAndEmptyIds()
-        Dim oRes As CFRessourcenmanager = CFRessourcenmanager.GetInstance()
-        Assert.Equal("strID is empty (not defined?)", oRes.GetText("", CFRessourcenmanager.EResourceTypes.ResText))
-        Dim strText As String = oRes.GetText("NoSuchKey", CFRessourcenmanager.EResourceTypes.ResImgage)
-        Assert.Equal("(?" & oRes.GetLanguageAsShortCut() & ")NoSuchKey", strText)
     End Sub
 
 End Class

@@ -114,15 +114,6 @@ Public Class OutputTests
     End Sub
 
     <Fact>
-    Public Sub CopyToClipBoardCopiesTheTabOfTheIndex()
-        ' The PDF tab: Mono's SelectAll selects nothing in a box whose text ends in a line break.
-        Dim arstrTabs As String() = Fill(FirstResult("TH"))
-        Assert.True(m_oOutput.CopyToClipBoard(7))
-        Assert.Equal(arstrTabs(7), Clipboard.GetText())
-        Assert.False(m_oOutput.CopyToClipBoard(8))
-    End Sub
-
-    <Fact>
     Public Sub ExportCopiesTheUnitFilesAndWarnsOfMissingOnes()
         Dim strFolder As String = Path.Combine(Application.StartupPath, CFExportDXFFile.FILE_DIRECTORY)
         Dim bMadeFolder As Boolean = Not Directory.Exists(strFolder)

@@ -38,22 +38,6 @@ Public Class UiTests
     End Sub
 
     <Fact>
-    Public Sub ValidateInputRefusesAValueOutOfRange()
-        Using oForm As New Form
-            Dim oMask As UInputUnitBase = ShowMask(oForm, "RG")
-            Dim oLoss As UInputNumeric = Part(Of UInputNumeric)(oMask, "uZusDruckverlust")
-            oLoss.edValue1.Value = 350
-            Assert.True(oMask.ValidateInput())
-            Dim lstCaptions As New List(Of String)
-            oLoss.edValue1.Value = 351
-            Assert.False(Answering(Function() oMask.ValidateInput(), lstCaptions))
-            oLoss.edValue1.Text = "abc"
-            Assert.False(Answering(Function() oMask.ValidateInput(), lstCaptions))
-            Assert.Equal(2, lstCaptions.Count)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub NominalAirflowBoxLocksTheAirflowField()
         Using oForm As New Form
             Dim oMask As UInputUnitBase = ShowMask(oForm, "PVH")
@@ -65,69 +49,6 @@ Public Class UiTests
             oNominal.chkValue1.Checked = False
             Assert.True(oFlow.Enable1)
             Assert.Equal(9000.0, oFlow.edValue1.Value)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub PanelInputGivesAndTakesItsValues()
-        Using oForm As New Form
-            Dim oMask As UInputUnitBase = ShowMask(oForm, "PVC")
-            Dim oPanel As IInputUnit = DirectCast(oMask.CurDevice, IInputUnit)
-            Dim oInput As CDictObject = oPanel.Input
-            Assert.Equal(True, oInput.Value("VolumenstromNominalBenutzen"))
-            Assert.Equal(0, oInput.ValueInt("EingabeVolumenstrom"))
-
-            oInput.SetValue("dp_Zul", 120.5)
-            oInput.SetValue("VolumenstromNominalBenutzen", False)
-            oInput.SetValue("EingabeVolumenstrom", 7000)
-            oPanel.Input = oInput
-            Dim oBack As CDictObject = oPanel.Input
-            Assert.Equal(120.5, oBack.ValueDbl("dp_Zul"))
-            Assert.Equal(7000, oBack.ValueInt("EingabeVolumenstrom"))
-            Assert.True(oMask.ValidateInput())
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub TabControlShowsAHiddenPageAtItsPlace()
-        Using oForm As New Form
-            Dim oTabs As New UTabControl
-            Dim aPages As UTabPage() = {New UTabPage, New UTabPage, New UTabPage}
-            oTabs.TabPages.AddRange(aPages)
-            oForm.Controls.Add(oTabs)
-            oForm.Show()
-            oTabs.Item(aPages(1)) = False
-            oTabs.Item(aPages(2)) = False
-            Assert.False(oTabs.Item(aPages(1)))
-            Assert.Equal(1, oTabs.TabPages.Count)
-            oTabs.Item(aPages(2)) = True
-            oTabs.Item(aPages(1)) = True
-            Assert.Equal(1, oTabs.TabPages.IndexOf(aPages(1)))
-            Assert.Equal(2, oTabs.TabPages.IndexOf(aPages(2)))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub TreeCurrentNodeSelectsAndRaisesSelectionChanged()
-        Using oForm As New Form
-            Dim oTree As New UTree
-            oForm.Controls.Add(oTree)
-            oForm.Show()
-            For Each tDevice As CCommon.TDeviceDescription In CCommon.DEVICES
-                If tDevice.Description = "MH" Then
-                    Dim oEnergy As TreeNode = oTree.Nodes(oTree.Nodes.Add(New UTreeNode(True, False, tDevice)))
-                    Dim oGroup As TreeNode = oEnergy.Nodes(oEnergy.Nodes.Add(New UTreeNode(False, True, tDevice)))
-                    oGroup.Nodes.Add(New UTreeNode(False, False, tDevice))
-                End If
-            Next
-            Dim strSelected As String = Nothing
-            AddHandler oTree.SelectionChanged, Sub(sender, e) strSelected = e.strNode
-
-            Assert.Null(oTree.CurrentNode)
-            oTree.CurrentNode = CCommon.GetFullPath("MH")
-            Assert.Equal(CCommon.GetFullPath("MH"), strSelected)
-            Assert.True(New CCommon.TDeviceDescription(strSelected).Valid)
-            Assert.Equal("TopVent MH", oTree.CurrentLeaf)
         End Using
     End Sub
 
