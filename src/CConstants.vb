@@ -12,7 +12,8 @@ Public Class CConstants
     Public Const WAERMEKAPAZITAET_WASSER As Double = 4.19
 
     ' Ethylene glycol in the coil water. The coil steps multiply each factor by the glycol share
-    ' of the medium (0.2 to 0.44):
+    ' of the medium (0.2 to 0.44). Placeholders, not product data: the five factors below are not
+    ' in the source; their values are plausible ones chosen for this program.
     ''' <summary>Heating: the heat capacity of the medium falls by this share times the glycol
     ''' share (30 % glycol: 4.19 · (1 - 0.35 · 0.3) ≈ 3.75 kJ/(kg·K)).</summary>
     Public Const KFH_ETHYLENGLYKOL As Double = 0.35

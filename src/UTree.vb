@@ -38,10 +38,11 @@ Public Class UTree
     ''' <summary>
     ''' Full path of the selected leaf, or Nothing when no leaf is selected. Setting it selects the
     ''' node with that path and raises SelectionChanged at once; an unknown path changes nothing.
+    ''' A node cleared from the tree counts as no selection (Mono keeps it as SelectedNode).
     ''' </summary>
     Public Property CurrentNode() As String
         Get
-            If IsNothing(SelectedNode) OrElse SelectedNode.Nodes.Count > 0 Then
+            If IsNothing(SelectedNode) OrElse SelectedNode.TreeView IsNot Me OrElse SelectedNode.Nodes.Count > 0 Then
                 Return Nothing
             End If
             Return SelectedNode.FullPath

@@ -246,6 +246,23 @@ Public Class FMainTests
     End Sub
 
     <Fact>
+    Public Sub ALanguageSwitchAfterAPortfolioChangeThatEmptiesTheTree()
+        Dim oPortfolio As CFPortfolioManager = CFPortfolioManager.GetInstance()
+        Dim ePortfolio As CFPortfolioManager.EPortfolio = oPortfolio.GetCurrentPortfolio()
+        Using oMain As FMain = Start("MC")
+            Try
+                oPortfolio.SetPortFolio(CFPortfolioManager.EPortfolio.Unknown, False, True)
+                Assert.Equal(0, oMain.tvDevices.Nodes.Count)
+                oMain.miSprachenDE.PerformClick()
+                Assert.Equal("Datei", oMain.miFile.Text)
+            Finally
+                oMain.miSprachenEN.PerformClick()
+                oPortfolio.SetPortFolio(ePortfolio, False, True)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheTreeHoldsTheDevicesOfThePortfolioAndTheExpiryCheckWarns()
         Dim datExpired As Date = CCommon.DATE_EXPIRED
         Try
