@@ -174,8 +174,9 @@ Public Class FMainTests
         Assert.Empty(lstCaptions)
         Assert.True(oMain.IsDisposed)
 
+        ' Changed through New here; the project data menu's change is checked in its own test.
         oMain = Start("")
-        Answering(Function() Click(oMain.miProjektDaten), New List(Of String), , EnterCustomer("Halle AG"))
+        Answering(Function() Click(oMain.miFileNew), New List(Of String), , EnterCustomer("Halle AG"))
         Answering(Function() Click(oMain.miFileExit), lstCaptions, , Press("Yes"))
         Assert.Equal({Text("TitelProjektDatenSpeichern")}, lstCaptions)
         Assert.True(oMain.Visible)
