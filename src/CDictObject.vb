@@ -147,7 +147,7 @@ Public Class CDictObject
 
             Next
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
