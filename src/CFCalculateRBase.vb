@@ -112,8 +112,7 @@ Public Class CFCalculateRBase
         ' Zuluft-Ausblas-Temperatur für die Ermittlung der Heizleistung holen
         AddDelimiter("Berechnung PWT (Heizen)")
         Dim oWT As New CFPWTHeating(m_dicResults, m_oData)
-        ' T_ZuluftPWT_Heizen from this step is the air inlet temperature for the register and
-        ' is also used for the discharge height below.
+        ' T_ZuluftPWT_Heizen from this step is the air inlet temperature for the register.
         oWT.CalculateWithFreezing(m_dicResults.ValueDbl("V_Nenn"), m_dicResults.ValueDbl("RWZ_Nom"), m_dicResults.ValueDbl("RWZ_Ref"), m_dicResults.ValueDbl("T_Aussenluft_Heizen"), m_dicResults.ValueDbl("T_Abluft_Heizen"), m_dicResults.ValueDbl("Rh_Abluft_Heizen"), m_dicResults.ValueDbl("Volumenstrom"), m_dicResults.ValueDbl("Luftvolumenfaktor"), m_dicResults.ValueBool("Vereisungsschutz"), m_dicResults.ValueDbl("T_Raumluft_Heizen"), "T_ZuluftPWT_Heizen", "RWZ_Heizen_Nom", "RWZ_Heizen", "WRG_Leistung_Heizen")
 
         '----------------------------------------------------------------------------------------
@@ -132,12 +131,10 @@ Public Class CFCalculateRBase
         '----------------------------------------------------------------------------------------
         ' Ausblashöhe Heizen
         AddDelimiter("Berechnung Ausblashoehe (Heizen)")
-        ' This step is given T_ZuluftPWT_Heizen, the temperature after the heat exchanger, not
-        ' T_Zuluft from the register. The discharge height here therefore does not depend on
-        ' the register result.
+        ' This step is given T_Zuluft from the register step, as in the other roof units.
         Dim oAusblas As New CFAusblashoeheR(m_dicResults, m_oData)
         oAusblas.Calculate(m_dicResults.ValueDbl("Volumenstrom"), _
-                          m_dicResults.ValueDbl("T_Raumluft_Heizen"), m_dicResults.ValueDbl("T_ZuluftPWT_Heizen"), _
+                          m_dicResults.ValueDbl("T_Raumluft_Heizen"), m_dicResults.ValueDbl("T_Zuluft"), _
                            "Ausblashoehe")
 
         '----------------------------------------------------------------------------------------
