@@ -55,7 +55,7 @@ Public Class CFDataRP
             {"ED_SD_ZUL", New Object() {15, 15, 15, 15, 15, 15, 15, 15, 15}},
             {"Lp_FOL_Nom", New Object() {56, 56, 55, 55, 56, 55, 55, 56, 55}},
             {"ED_SD_FOL", New Object() {11, 11, 11, 11, 11, 11, 11, 11, 11}},
-            {"kp_ZUL", New Object() {0.0105, 0.0105, 0.0167, 0.0167, 0.0105, -0.0167, 0.0167, 0.0105, 0.0167}},           ' 14.02.2014 Phase II #5113
+            {"kp_ZUL", New Object() {0.0105, 0.0105, 0.0167, 0.0167, 0.0105, 0.0167, 0.0167, 0.0105, 0.0167}},           ' 14.02.2014 Phase II #5113
             {"kp_FOL", New Object() {0.0105, 0.0105, 0.0167, 0.0167, 0.0105, 0.0167, 0.0167, 0.0105, 0.0167}},
             {"Schalldruckpegel_WP", New Object() {59, 63, 63, 67, 59, 59, 63, 60, 67}},          ' Phase II #5119 only used at CDialogSchalldruck.vb
             {"Anschlussleistung", New Object() {4.3, 4.3, 8.4, 8.4, 4.2, 8.2, 8.2, 4.2, 8.2}},
