@@ -396,9 +396,8 @@ Public Class CFElektrischeLeistungBase
 
         Dim Pel_FOL_Nom As Double = DataAsDbl("Pel_FOL_Nom")
         Dim Pel_FOL_Real As Double = Pel_FOL_Nom * Pow(Luftvolumenfaktor, 3)
-        ' The heating and electric register drops are added on the extract side as well as the
-        ' supply side.
-        Dim dPel_FOL As Double = ke * (dp_ABL_Optionen + SD_ABL_PEL * dp_SD_ABL + SD_FOL_PEL * dp_SD_FOL + dp_Register_Heizen + dp_Elektroregister)
+        ' The heating and electric register drops are added on the supply side only.
+        Dim dPel_FOL As Double = ke * (dp_ABL_Optionen + SD_ABL_PEL * dp_SD_ABL + SD_FOL_PEL * dp_SD_FOL)
 
         Dim Pel_reg As Double = DataAsDbl("Pel_reg")
         Dim Pel As Double = (Pel_ZUL_Real + Pel_FOL_Real + dPel_ZUL + dPel_FOL + Pel_reg) / 1000
