@@ -130,7 +130,7 @@ Public Class CFExportDXFFile
             End If
             For Each strFileItem As String In astrFiles
                 Dim strFilePath As String = Path.Combine(strDirectory, strFileItem)
-                If strFilePath.Length > 0 Then
+                If strFileItem.Length > 0 Then
                     If File.Exists(strFilePath) = True Then
                         strRet = String.Format("{0}ok:{1}{2}", strRet, strFilePath, vbCrLf)
                     Else
@@ -163,10 +163,10 @@ Public Class CFExportDXFFile
             Try
                 Dim oImg As Image = CFRessourcenmanager.GetInstance.Image(oFile.strImage)
                 If IsNothing(oImg) = True Then
-                    dicMissingImages.Add(oFile.strTyp, oFile.strImage)
+                    dicMissingImages(oFile.strTyp) = oFile.strImage
                 End If
             Catch ex As Exception
-                dicMissingImages.Add(oFile.strTyp, oFile.strImage)
+                dicMissingImages(oFile.strTyp) = oFile.strImage
             End Try
         Next
         If dicMissingFiles.Count > 0 Then
