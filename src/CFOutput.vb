@@ -235,6 +235,7 @@ Public Class CFOutput
             End Using
 
         Catch ex As Exception
+            Return False
         End Try
 
         Return True
