@@ -44,7 +44,7 @@ Partial Public Class CFOutputTechnicalData
                 AddIdTextWithValue("TechDataWabstandmin", "Wandabstand_min", CFormatHelper.EStdFormat.Strom, CFRichTextBoxBase.EFont.Normal, CFRichTextBoxBase.EColor.Normal, True)
 
             Case CCommon.EMounting.Wall
-                AddIdTextWithValue("TechDataWabstandmax", "Wandabstand_max", CFormatHelper.EFormat.E, CFRichTextBoxBase.EFont.Normal, CFRichTextBoxBase.EColor.Normal, True)
+                AddIdTextWithValue("TechDataWabstandmax", "Wandabstand_max", CFormatHelper.EStdFormat.Strom, CFRichTextBoxBase.EFont.Normal, CFRichTextBoxBase.EColor.Normal, True)
                 AddIdTextWithValue("TechDataWabstandmin", "Wandabstand_min", CFormatHelper.EStdFormat.Strom, CFRichTextBoxBase.EFont.Normal, CFRichTextBoxBase.EColor.Normal, True)
         End Select
 
