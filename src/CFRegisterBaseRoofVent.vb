@@ -90,7 +90,7 @@ Public Class CFRegisterBaseRoofVent
                                                -2.416666667, -3.1, -2.966666667, 0, 0, 0, _
                                                -1.6, -2.166666667, 0, 0, _
                                                -1.633333333, -2.066666667})
-        oDictDblArray.Add("mediumKm", New Double(23) {})
+        oDictDblArray.Add("mediumKm", New Double(21) {})
         oDictDblArray.Add("kKm", New Double() {0, 0, 0, 0, -116.5, -191, -225, 0, 0, 0, _
                                                -112, -180, -216, 0, 0, 0, -80, -126, 0, 0, -76, -125})
         ' Columns 0-12 are capped at 150 and columns 13-21 at 90. For CFRegisterRC that splits
