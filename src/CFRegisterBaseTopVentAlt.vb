@@ -365,6 +365,10 @@ Public Class CFRegisterTopVentOXYVAP
         ' parameter order. OXYVAP returns Nothing unless its temperature, pressure and humidity
         ' range checks all pass.
         OxyVapValues = OXYVAP(T_Mischluft, Rh_Mischluft, AmbientPressure, Gerippte_Oberflaeche, V_Nenn_Kuehlen)
+        ' Outside the validity range of the model every result is reported as NaN.
+        If OxyVapValues Is Nothing Then
+            OxyVapValues = New Double() {Double.NaN, Double.NaN, Double.NaN, Double.NaN, Double.NaN, Double.NaN, Double.NaN, Double.NaN}
+        End If
         'Zulufttemperatur aus Modellrechnung       [Grad Celsius]
         Add(i_strT_Zuluft_Kuehlen, OxyVapValues(0))
         'Relative Feuchte, Zuluft                  [%]

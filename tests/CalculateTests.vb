@@ -132,6 +132,10 @@ Public Class CalculateTests
         Assert.All(oSize9, Sub(r) Assert.True(r.ValueBool("MischluftBerechnung")))
         Assert.True(oSize9(0).ValueDbl("Heizleistung") < oSize9(2).ValueDbl("Heizleistung"))
         Assert.True(oSize9(0).ValueDbl("Kuehlleistung_sensibel") > 0)
+        ' Mixed air that the panel accepts but the cooler's model does not cover gives no cooling
+        ' figures instead of an error.
+        oAdiabat.Input.SetValue("T_Mischluft", 55.0)
+        Assert.All(Calculate(oAdiabat).Skip(3), Sub(r) Assert.True(Double.IsNaN(r.oResults.ValueDbl("Kuehlleistung_sensibel"))))
 
         ' An air flow below V_min is raised to it, with a note.
         Dim oLow As CFInput = NewInput("CC")
