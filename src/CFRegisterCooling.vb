@@ -1041,6 +1041,10 @@ Public MustInherit Class CFRegisterCooling
             (p_Kuehlen - (phi_Raumluft / 100 * ps_Raumluft))
         Dim x_Abluft As Double = x_Raumluft
         Dim x_In_Register As Double = x_Abluft
+        If Aussenluftanteil > 0 Then
+            x_In_Register = (x_Abluft * (1 - (Aussenluftanteil / 100))) + _
+                (x_Aussenluft * (Aussenluftanteil / 100))
+        End If
         Dim ps_Kuehlen As Double = 610.78 * Math.Exp(T_In_Register / (T_In_Register + 238.3) * 17.2964)
         Dim x_Kuehlen As Double = x_In_Register
         Dim Rh_In_Register As Double = p_Kuehlen / ps_Kuehlen * _

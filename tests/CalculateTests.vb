@@ -137,6 +137,13 @@ Public Class CalculateTests
         oAdiabat.Input.SetValue("T_Mischluft", 55.0)
         Assert.All(Calculate(oAdiabat).Skip(3), Sub(r) Assert.True(Double.IsNaN(r.oResults.ValueDbl("Kuehlleistung_sensibel"))))
 
+        ' The heat pump's coil takes in the outdoor air's moisture with its share.
+        Dim oOutdoor As CFInput = NewInput("SP")
+        oOutdoor.Input.SetValue("MindestAussenluftMenge", 30.0)
+        For Each oResult As CFCalculate.TResult In Calculate(oOutdoor)
+            Assert.True(oResult.oResults.ValueDbl("x_In_Register_Kuehlen") > oResult.oResults.ValueDbl("x_Raumluft_Kuehlen"))
+        Next
+
         ' An air flow below V_min is raised to it, with a note.
         Dim oLow As CFInput = NewInput("CC")
         oLow.Input.SetValue("VolumenstromNominalBenutzen", False)
