@@ -308,7 +308,7 @@ Public Class CFRegisterBaseRoofVentLW
                            0.516666667, _
                            0.650})
 
-    dicK_ZuluftTemperatur_Kuehlen.Add("medium", New Double(8) {})
+    dicK_ZuluftTemperatur_Kuehlen.Add("medium", New Double(9) {})
 
     dicK_ZuluftTemperatur_Kuehlen.Add("k", _
              New Double() {0.000, _
@@ -386,7 +386,7 @@ Public Class CFRegisterBaseRoofVentLW
                            -4.083333333, _
                            -4.233333333})
 
-    dicK_KondensatMenge.Add("mediumKm", New Double(8) {})
+    dicK_KondensatMenge.Add("mediumKm", New Double(9) {})
     dicK_KondensatMenge.Add("kKm", _
              New Double() {0.000, _
                            0.000, _
