@@ -278,9 +278,11 @@ Public Class CFRichTextBoxBase
             Case EFont.Bold
                 m_rtbText.SelectionFont = m_oFonts(1)
         End Select
-        ' EColor.Normal leaves SelectionColor as it is, so the appended text keeps the colour
-        ' already in effect at the end of the box.
+        ' EColor.Normal sets SelectionColor to the box's ForeColor, so the appended text does
+        ' not keep a colour left over at the end of the box.
         Select Case i_eColor
+            Case EColor.Normal
+                m_rtbText.SelectionColor = m_rtbText.ForeColor
             Case EColor.Red
                 m_rtbText.SelectionColor = Color.Red
             Case EColor.Blue

@@ -51,6 +51,9 @@ Public Class OutputTests
         Assert.Contains(String.Format("Room air temperature{0}{1:f2}{0}°C", vbTab, oResult.oResults.ValueDbl("T_Raumluft_Heizen")), arstrTabs(1))
         Assert.Contains("Unit type" & vbTab & oResult.oResults.ValueStr("Gtyp"), arstrTabs(2))
         Assert.Contains(String.Format("Air flow{0}{1:f0}{0}m³/h", vbTab, oResult.oResults.ValueDbl("Volumenstrom")), arstrTabs(2))
+        ' Rows after a red title go back to the box's own colour.
+        m_artbBoxes(2).Select(arstrTabs(2).TrimEnd().Length - 1, 1)
+        Assert.Equal(m_artbBoxes(2).ForeColor, m_artbBoxes(2).SelectionColor)
         If i_strCode = "RH" Then Assert.Contains("Notes" & vbTab & "Risk of icing in the heat exchanger", arstrTabs(2))
         For Each oHinweis As CFCalculateResults.CHinweis In CType(oResult.oResults.Value("Hinweis"), List(Of CFCalculateResults.CHinweis))
             Assert.Contains(oHinweis.Hinweis, arstrTabs(2))
