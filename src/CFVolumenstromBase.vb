@@ -69,8 +69,8 @@ Public Class CFVolumenstromBase
                 End If
 
                 If Math.Round(V_input, 0) > Math.Round(V_max, 0) Then
-                    Me.AddHinweis("HinweisVolumenstromMax", CFormatHelper.Format(V_Nenn, CFormatHelper.EStdFormat.VNenn))
-                    V = V_Nenn
+                    Me.AddHinweis("HinweisVolumenstromMax", CFormatHelper.Format(V_max, CFormatHelper.EStdFormat.VNenn))
+                    V = V_max
                 End If
             End If
         End If

@@ -91,6 +91,12 @@ Public Class CalcRoofProcessTests
 
         Assert.Equal(dicHigh.ValueDbl("V_Nenn"), dicHigh.ValueDbl("Volumenstrom"))
         Assert.Equal({"HinweisVolumenstromMax"}, HinweisIds(dicHigh))
+
+        ' A process unit runs above V_Nenn up to V_max, and is limited there.
+        Dim dicProcess As CDictObject = Calculate(New CFCalculatePVH_10B_SV, NewInput("PVH", 99000))
+        Dim V_max As Double = dicProcess.ValueDbl("V_max")
+        Assert.Equal(V_max, dicProcess.ValueDbl("Volumenstrom"))
+        Assert.Equal(CFormatHelper.Format(V_max, CFormatHelper.EStdFormat.VNenn), CType(dicProcess.Value("Hinweis"), List(Of CFCalculateResults.CHinweis))(0).Value)
     End Sub
 
     <Fact>
