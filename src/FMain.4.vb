@@ -336,6 +336,8 @@ Partial Public Class FMain
             g.DrawLine(pen, 400, 300, 400, 600)
             g.DrawString("T_AUL", font, SystemBrushes.WindowText, New Point(300, 300))
         End Using
+        pen.Dispose()
+        font.Dispose()
 
         ' Replaces whatever the user had on the clipboard; the clipboard is only used to move the
         ' image into the RichTextBox.
@@ -349,6 +351,7 @@ Partial Public Class FMain
             rtbHXDiagram.Paste()
         End If
         rtbHXDiagram.ReadOnly = True
+        imgResource.Dispose()
     End Sub
 
     Private Sub bnEncrypt_Click(sender As Object, e As EventArgs) Handles bnEncrypt.Click
@@ -379,10 +382,11 @@ Partial Public Class FMain
         ' Wird die CheckBox aktiviert, so muss die Password-Abfrage durchgeführt werden.
         If bIsChecked Then
             ' Unchecking needs no password; only turning the box on shows the dialog.
-            Dim oSecurityDlg As New FSecurity
-            If oSecurityDlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                CType(sender, CheckBox).Checked = True
-            End If
+            Using oSecurityDlg As New FSecurity
+                If oSecurityDlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                    CType(sender, CheckBox).Checked = True
+                End If
+            End Using
         End If
     End Sub
 
