@@ -1284,7 +1284,7 @@ Partial Class FMain
         Me.pnlOutOptions.SetRowSpan(Me.rtbOutOptions, 2)
         Me.rtbOutOptions.Size = New System.Drawing.Size(676, 378)
         Me.rtbOutOptions.TabIndex = 9
-        Me.rtbOutOptions.Text = """"
+        Me.rtbOutOptions.Text = ""
         '
         'tpOutControl
         '
