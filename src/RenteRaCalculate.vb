@@ -246,7 +246,8 @@ Public Class CFCalculateTVBase
         Next
 
         If Not bTab_OK Then
-
+            Add("Heizleistung", Double.NaN)
+            Exit Sub
         End If
 
         AddDelimiter("Berechnung Leistungsdaten (Heizen)")
