@@ -216,8 +216,8 @@ Public Class CFCalculateTopVentHeizenSH
         ' The latent cooling output is passed as zero. Only the sensible output of the cooling
         ' register is passed in.
         objKuehlung.Calculate(m_dicResults.ValueDbl("V_Nenn_Kuehlen"), _
-                                  m_dicResults.ValueDbl("T_Aussenluft_Heizen"), _
-                                  m_dicResults.ValueDbl("T_Raumluft_Heizen"), _
+                                  m_dicResults.ValueDbl("T_Aussenluft_Kuehlen"), _
+                                  m_dicResults.ValueDbl("T_Raumluft_Kuehlen"), _
                                   m_dicResults.ValueDbl("Kuehlleistung_sensibel"), _
                                   0.0R, _
                                   "InstallierteKaelteleistung", "DeckungTransmission_Kuehlen")
