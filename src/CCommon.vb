@@ -1385,13 +1385,13 @@ Public Class CCommon
 	''' </summary>
 	''' <returns>Fan speed list</returns>
 	Public Shared Function GetFanSpeedList() As Dictionary(Of Integer, String)
-		Dim oMediumList As New Dictionary(Of Integer, String)
+		Dim oFanSpeedList As New Dictionary(Of Integer, String)
 		For Each oFanSpeed As TFanSpeedDescription In FANSPEED_LIST
 			' Keys are EFanSpeed values. Speed3 is not in FANSPEED_LIST, so it never appears
 			' in this choice.
-			oMediumList.Add(oFanSpeed.FanSpeed, CFRessourcenmanager.GetInstance.GetText(oFanSpeed.TextId, CFRessourcenmanager.EResourceTypes.ResText))
+			oFanSpeedList.Add(oFanSpeed.FanSpeed, CFRessourcenmanager.GetInstance.GetText(oFanSpeed.TextId, CFRessourcenmanager.EResourceTypes.ResText))
 		Next
-		Return oMediumList
+		Return oFanSpeedList
 	End Function
 
 	''' <summary>
@@ -1453,12 +1453,12 @@ Public Class CCommon
 	''' </summary>
 	''' <returns>Mounting list</returns>
 	Public Shared Function GetMountingList() As Dictionary(Of Integer, String)
-		Dim oMediumList As New Dictionary(Of Integer, String)
+		Dim oMountingList As New Dictionary(Of Integer, String)
 		For Each oMounting As TMountingDescription In MOUNTING_LIST
 			' Keys are EMounting values, 0 and 1, which equal the list positions here.
-			oMediumList.Add(oMounting.Mounting, CFRessourcenmanager.GetInstance.GetText(oMounting.TextId, CFRessourcenmanager.EResourceTypes.ResText))
+			oMountingList.Add(oMounting.Mounting, CFRessourcenmanager.GetInstance.GetText(oMounting.TextId, CFRessourcenmanager.EResourceTypes.ResText))
 		Next
-		Return oMediumList
+		Return oMountingList
 	End Function
 
 	''' <summary>
@@ -1489,10 +1489,10 @@ Public Class CCommon
 	''' </summary>
 	''' <returns>Standard filter list</returns>
 	Public Shared Function GetFilterListStandard() As Dictionary(Of Integer, String)
-		Dim oMediumList As New Dictionary(Of Integer, String)
+		Dim oFilterList As New Dictionary(Of Integer, String)
 		' The single key 0 matches EFilterStandard.Standard.
-		oMediumList.Add(0, CFRessourcenmanager.GetInstance.GetText("EFilter_Standard", CFRessourcenmanager.EResourceTypes.ResText))
-		Return oMediumList
+		oFilterList.Add(0, CFRessourcenmanager.GetInstance.GetText("EFilter_Standard", CFRessourcenmanager.EResourceTypes.ResText))
+		Return oFilterList
 	End Function
 
 	''' <summary>
@@ -1548,12 +1548,12 @@ Public Class CCommon
 	''' </summary>
 	''' <returns>Filter list</returns>
 	Public Shared Function GetFilterList() As Dictionary(Of Integer, String)
-		Dim oMediumList As New Dictionary(Of Integer, String)
+		Dim oFilterList As New Dictionary(Of Integer, String)
 		For Each oFilter As TFilterDescription In FILTER_LIST
 			' Keys are EFilter values, so the selected key converts straight back to EFilter.
-			oMediumList.Add(oFilter.Filter, CFRessourcenmanager.GetInstance.GetText(oFilter.TextId, CFRessourcenmanager.EResourceTypes.ResText))
+			oFilterList.Add(oFilter.Filter, CFRessourcenmanager.GetInstance.GetText(oFilter.TextId, CFRessourcenmanager.EResourceTypes.ResText))
 		Next
-		Return oMediumList
+		Return oFilterList
 	End Function
 
 	''' <summary>
@@ -1561,13 +1561,13 @@ Public Class CCommon
 	''' </summary>
 	''' <returns>Filter list FFK</returns>
 	Public Shared Function GetFilterListFFK() As Dictionary(Of Integer, String)
-		Dim oMediumList As New Dictionary(Of Integer, String)
+		Dim oFilterList As New Dictionary(Of Integer, String)
 		For Each oFilter As TFilterDescription In FILTER_LISTFFK
 			' Because Filter is left out, this list has keys 0 and 2. A combo index of 1 here
 			' means FlatFilter, not key 1.
-			oMediumList.Add(oFilter.Filter, CFRessourcenmanager.GetInstance.GetText(oFilter.TextId, CFRessourcenmanager.EResourceTypes.ResText))
+			oFilterList.Add(oFilter.Filter, CFRessourcenmanager.GetInstance.GetText(oFilter.TextId, CFRessourcenmanager.EResourceTypes.ResText))
 		Next
-		Return oMediumList
+		Return oFilterList
 	End Function
 
 	''' <summary>
@@ -1627,12 +1627,12 @@ Public Class CCommon
 	''' </summary>
 	''' <returns>Orientation list</returns>
 	Public Shared Function GetOrientationList() As Dictionary(Of Integer, String)
-		Dim oMediumList As New Dictionary(Of Integer, String)
+		Dim oOrientationList As New Dictionary(Of Integer, String)
 		For Each oOrientation As TOrientationDescription In ORIENTATION_LIST
 			' Keys are EOrientation values, 0 and 1, which equal the list positions here.
-			oMediumList.Add(oOrientation.Orientation, CFRessourcenmanager.GetInstance.GetText(oOrientation.TextId, CFRessourcenmanager.EResourceTypes.ResText))
+			oOrientationList.Add(oOrientation.Orientation, CFRessourcenmanager.GetInstance.GetText(oOrientation.TextId, CFRessourcenmanager.EResourceTypes.ResText))
 		Next
-		Return oMediumList
+		Return oOrientationList
 	End Function
 
 	''' <summary>
