@@ -884,7 +884,7 @@ Public MustInherit Class CFRegisterCooling
         Dim deltah As Double = H_In_RegisterKuehlen - H_Zuluft_Kuehlen_nom
         ' 1.2 kg/m³ times m³/h over 3600 times kJ/kg gives kW: 4325 m³/h and 10 kJ/kg give 14.4
         ' kW.
-        Dim Kuehlleistung_Register_nom As Double = 1.2 * (Volumenstrom_korr / 3600) * deltah
+        Dim Kuehlleistung_Register_nom As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * deltah
 
         ' Berechnung der maximale Kühlleistung der WP
         Dim oCFRegisterWP As New CFRegisterWP(m_dicResults, m_oData, i_eWPTyp)
@@ -914,13 +914,11 @@ Public MustInherit Class CFRegisterCooling
         Dim Rh_Zuluft_Kuehlen As Double = p_Kuehlen / ps_In_Register_WP * (x_Zuluft_Kuehlen / (0.622 + x_Zuluft_Kuehlen)) * 100
 
         ' Berechnung der Kühlleistung der WP
-        Dim Kondensatmenge As Double = 1.2 * (Volumenstrom_korr / 3600) * dx_Register_WP * 3600 ' [kg/h]
+        Dim Kondensatmenge As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * dx_Register_WP * 3600 ' [kg/h]
         ' The condensate is 1.2 * V * dx in kg/h: 4325 m³/h and dx 0.002 give 10.4 kg/h, which
         ' becomes 7.06 kW here.
         Dim Kuehlleistung_latent As Double = Kondensatmenge * 2450 / 3600
-        ' Density 1.2 and heat capacity 1.01 are written inline here, not taken from the
-        ' CConstants values used by the chilled water methods.
-        Dim Kuehlleistung_sensibel As Double = 1.2 * (Volumenstrom_korr / 3600) * 1.01 * (T_In_Register_WP - T_Zuluft_Kuehlen)
+        Dim Kuehlleistung_sensibel As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * CConstants.WAERMEKAPAZITAET_LUFT * (T_In_Register_WP - T_Zuluft_Kuehlen)
         Dim Kuehlleistung As Double = Kuehlleistung_sensibel + Kuehlleistung_latent
         Dim KuehlLeistung_WP As Double = Kuehlleistung
         ' Berechnung der Elektrische Leistung für Kühlen der WP
@@ -1090,7 +1088,7 @@ Public MustInherit Class CFRegisterCooling
         Dim H_In_RegisterKuehlen As Double = 1.01 * T_In_Register + x_In_Register * _
                                 (2501 + 1.84 * T_In_Register)
         Dim deltah As Double = H_In_RegisterKuehlen - H_Zuluft_Kuehlen_nom
-        Dim Kuehlleistung_Register_nom As Double = 1.2 * (Volumenstrom_korr / 3600) * deltah
+        Dim Kuehlleistung_Register_nom As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * deltah
         ' Berechnung der maximale Kühlleistung der WP
         Dim oCFRegisterWP As New CFRegisterWP(m_dicResults, m_oData, i_eWPTyp)
 
@@ -1115,10 +1113,10 @@ Public MustInherit Class CFRegisterCooling
         Dim Rh_Zuluft_Kuehlen As Double = p_Kuehlen / ps_In_Register_WP * (x_Zuluft_Kuehlen / _
             (0.622 + x_Zuluft_Kuehlen)) * 100
         '   Berechnung der Kühlleistung der WP
-        Dim Kondensatmenge As Double = 1.2 * (Volumenstrom_korr / 3600) * dx_Register_WP * _
+        Dim Kondensatmenge As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * dx_Register_WP * _
             3600  ' [kg/h]
         Dim Kuehlleistung_latent As Double = Kondensatmenge * 2450 / 3600
-        Dim Kuehlleistung_sensibel As Double = 1.2 * (Volumenstrom_korr / 3600) * 1.01 * (T_In_Register_WP - T_Zuluft_Kuehlen)
+        Dim Kuehlleistung_sensibel As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * CConstants.WAERMEKAPAZITAET_LUFT * (T_In_Register_WP - T_Zuluft_Kuehlen)
         Dim Kuehlleistung As Double = Kuehlleistung_sensibel + Kuehlleistung_latent
         Dim KuehlLeistung_WP As Double = Kuehlleistung
         '   Berechnung der Elektrische Leistung für Kühlen der WP
@@ -1459,7 +1457,7 @@ Public MustInherit Class CFRegisterCooling
         Dim H_In_RegisterKuehlen As Double = 1.01 * T_In_Register + x_In_Register * _
                                 (2501 + 1.84 * T_In_Register)
         Dim deltah As Double = H_In_RegisterKuehlen - H_Zuluft_Kuehlen_nom
-        Dim Kuehlleistung_Register_nom As Double = 1.2 * (Volumenstrom_korr / 3600) * deltah
+        Dim Kuehlleistung_Register_nom As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * deltah
         ' Berechnung der maximale Kühlleistung der WP
         Dim oCFRegisterWP As New CFRegisterWP(m_dicResults, m_oData, i_eWPTyp)
 
@@ -1483,10 +1481,10 @@ Public MustInherit Class CFRegisterCooling
         Dim Rh_Zuluft_Kuehlen As Double = p_Kuehlen / ps_In_Register_WP * (x_Zuluft_Kuehlen / _
             (0.622 + x_Zuluft_Kuehlen)) * 100
         '   Berechnung der Kühlleistung der WP
-        Dim Kondensatmenge As Double = 1.2 * (Volumenstrom_korr / 3600) * dx_Register_WP * _
+        Dim Kondensatmenge As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * dx_Register_WP * _
             3600  ' [kg/h]
         Dim Kuehlleistung_latent As Double = Kondensatmenge * 2450 / 3600
-        Dim Kuehlleistung_sensibel As Double = 1.2 * (Volumenstrom_korr / 3600) * 1.01 * (T_In_Register_WP _
+        Dim Kuehlleistung_sensibel As Double = CConstants.DICHTE_LUFT * (Volumenstrom_korr / 3600) * CConstants.WAERMEKAPAZITAET_LUFT * (T_In_Register_WP _
                          - T_Zuluft_Kuehlen)
         Dim Kuehlleistung As Double = Kuehlleistung_sensibel + Kuehlleistung_latent
         Dim KuehlLeistung_WP As Double = Kuehlleistung

@@ -26,7 +26,7 @@ Public Class CFZulufttemperaturBase
         ' x is the outdoor-air share in percent: x 0 uses only T_ABL, and x 100 uses only T_AUL.
         ' Example: T_ABL 20, T_AUL 0, x 25 gives a mix of 15. With V 3600 and Q 12.12 the coil
         ' adds 10, giving 25. V 0 yields Infinity or NaN.
-        Dim T_ZUL As Double = Q / ((V / 3600) * 1.2 * 1.01) + (T_ABL * (100 - x) / 100 + T_AUL * x / 100)
+        Dim T_ZUL As Double = Q / ((V / 3600) * CConstants.DICHTE_LUFT * CConstants.WAERMEKAPAZITAET_LUFT) + (T_ABL * (100 - x) / 100 + T_AUL * x / 100)
 
         ' Only adds a hint. The temperature is stored unclamped even above the limit. After
         ' rounding to one decimal, 60.04 raises no hint.
