@@ -145,7 +145,7 @@ Public Class CFRichTextBoxBase
         If IsNothing(i_oValue) Then
             strValue = ""
         Else
-            strValue = CFormatHelper.Format(i_oValue, CType(i_eFormat, CFormatHelper.EFormat))
+            strValue = CFormatHelper.Format(i_oValue, i_eFormat)
         End If
         strText = GetText(i_strTextId)
         strText = String.Format(strText, strValue)
@@ -179,7 +179,7 @@ Public Class CFRichTextBoxBase
         If IsNothing(i_strValue1FromResult) Then
             strValue1 = ""
         Else
-            strValue1 = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue1FromResult), CType(i_eFormat1, CFormatHelper.EFormat))
+            strValue1 = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue1FromResult), i_eFormat1)
         End If
         If IsNothing(i_strValue2FromResult) Then
             strValue2 = ""
@@ -202,12 +202,12 @@ Public Class CFRichTextBoxBase
         If IsNothing(i_strValue1FromResult) Then
             strValue1 = ""
         Else
-            strValue1 = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue1FromResult), CType(i_eFormat1, CFormatHelper.EFormat))
+            strValue1 = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue1FromResult), i_eFormat1)
         End If
         If IsNothing(i_strValue2FromResult) Then
             strValue2 = ""
         Else
-            strValue2 = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue2FromResult), CType(i_eFormat2, CFormatHelper.EFormat))
+            strValue2 = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue2FromResult), i_eFormat2)
         End If
         If IsNothing(i_strValue3FromResult) Then
             strValue3 = ""
@@ -236,7 +236,7 @@ Public Class CFRichTextBoxBase
             ElseIf i_eFormat = CFormatHelper.EFormat.E Then                     'Bonezahlen nicht auf m_oResults
                 strValue = ""
             Else
-                strValue = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue), CType(i_eFormat, CFormatHelper.EFormat))
+                strValue = CFormatHelper.Format(m_oResult.oResults.Value(i_strValue), i_eFormat)
             End If
         End If
         strText = GetText(i_strTextId)
