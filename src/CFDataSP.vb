@@ -79,7 +79,7 @@ Public Class CFDataSP
         {"Anzahl_WP", New Object() {1, 1, 1, 1, 1, 1, 2, 1, 1}},
         {"Text_Anzahl_WP", New Object() {"", "", "", "", "", "", "2x", "", ""}},
         {"Pel_Nom_ges", New Object() {1268, 1268, 2231, 2331, 1170, 2320, 2320, 1170, 2320}},
-        {"Pel_ZUL_Nom", New Object() {1108, 1108, 2071, 2071, 1091, 2243, 2243, 1091, 224}},
+        {"Pel_ZUL_Nom", New Object() {1108, 1108, 2071, 2071, 1091, 2243, 2243, 1091, 2243}},
         {"dp_SD", New Object() {0, 0, 0, 0, 0, 0, 0, 0, 0}},
         {"dp_ZUL_Max_Optionen", New Object() {240, 240, 70, 70, 128, 32, 32, 128, 32}},
         {"ke-Wert", New Object() {2.07, 2.07, 3.5, 3.5, 2.07, 3.5, 3.5, 2.07, 3.5}},

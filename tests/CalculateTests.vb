@@ -108,7 +108,10 @@ Public Class CalculateTests
         Assert.Equal(3, oResults.Count)
         AssertNumberedFromOne(oResults)
         CFPortfolioManager.GetInstance.SetPortFolio(CFPortfolioManager.EPortfolio.Milazo, False, False)
-        Assert.Equal(9, Calculate(NewInput("SP")).Count)
+        oResults = Calculate(NewInput("SP"))
+        Assert.Equal(9, oResults.Count)
+        ' The SH56 variant has the fan of its sister SP-9-P.
+        Assert.Equal(oResults(5).oResults.ValueDbl("ElektrischeLeistung"), oResults(8).oResults.ValueDbl("ElektrischeLeistung"))
     End Sub
 
     <Fact>
