@@ -323,6 +323,8 @@ Public Class CFRegisterBaseRoofVentLW
                            -4.050})
 
     dicK_DruckverlustWasser_Kuehlen = New CDictDblArray()
+    ' Columns 6 to 9 share the heating kP of the KC coils of the same type (columns 7 and 8 of
+    ' CFRegisterBaseRoofVentK), so they take those coils' cooling kP as well.
     dicK_DruckverlustWasser_Kuehlen.Add("kP", _
         New Double() {0.000, _
                       0.000, _
@@ -330,10 +332,10 @@ Public Class CFRegisterBaseRoofVentLW
                       0.000, _
                       0.000, _
                       0.000, _
-                      -3.800, _
-                      -2.750, _
-                      -5.000, _
-                      -4.050})
+                      0.00000065, _
+                      0.0000004, _
+                      0.00000065, _
+                      0.0000004})
 
     ''..............................................................................
     ''.Kondensatmenge

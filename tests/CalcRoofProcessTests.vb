@@ -73,6 +73,7 @@ Public Class CalcRoofProcessTests
             Dim Q_sensibel As Double = dic.ValueDbl("Kuehlleistung_sensibel")
             Assert.True(Q_sensibel > 10 AndAlso dic.ValueDbl("Kuehlleistung") > Q_sensibel, String.Format("Kuehlleistung {0}", Q_sensibel))
             Assert.Equal(Q_sensibel, V / 3600 * RHO_CP * (dic.ValueDbl("T_ZuluftPWT_Kuehlen") - dic.ValueDbl("T_Zuluft_Kuehlen")), 6)
+            If i_strUnitType <> "RP" Then Assert.InRange(dic.ValueDbl("Druckverlust_Kuehlen"), 0.1, 100.0)
         End If
     End Sub
 
